@@ -2131,7 +2131,7 @@ LParameterFertig:
         ' This runs after the field loop, because that loop resets invisible to 0 for every field
         ' the ERP still has. These matching fields are hidden here, after the delete has run, and
         ' so are not deleted.
-        For Each str In FieldList
+        For Each str As String In FieldList
             seplist = str.Split(","c)
             SQLSTRING = "Update Feldzuweisungen set invisible=1 where Feldzuweisungen.Zieltabelle='" + seplist(0).ToString + "' AND Feldzuweisungen.Feldname like '" + seplist(1).ToString + "';"
             FBExecuteSQLNonQuery(SQLSTRING, FB_CON_LieferantTabelle)

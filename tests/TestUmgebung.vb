@@ -1,0 +1,84 @@
+Imports System.IO
+Imports System.Reflection
+Imports SellaTix.mdlAllgemein
+Imports SellaTix.mdlFBDatenbank
+
+''' <summary>
+''' Shared set-up of the tests: a fresh data folder with its main database, the sign-in to the ERP
+''' stand-in, and a watcher that answers the program's message boxes and keeps their texts.
+''' </summary>
+Public Module TestUmgebung
+
+    Public ReadOnly Meldungen As New List(Of String)
+    ''' <summary>The button that the watcher presses in the next message boxes (if the box has it).</summary>
+    Public Antwort As DialogResult = DialogResult.OK
+    Private Waechter As System.Threading.Timer
+    Private Datenordner As String
+
+    ''' <summary>A data folder of its own for this test run, with the main database connected.</summary>
+    Public Sub Datenbank_Bereit()
+        If Datenordner Is Nothing Then
+            Datenordner = Path.Combine(Path.GetTempPath, "SellaTixTest_" & Guid.NewGuid.ToString("N"))
+            Directory.CreateDirectory(Datenordner)
+            CommonAppDataFolder = Datenordner
+            mdlSellaTix.FB_Database_Connectionstring()
+            Assert.True(FBConnectToDatabase(FBcsb.ToString))
+        End If
+        Meldungsfenster_Beantworten()
+    End Sub
+
+    ''' <summary>Signs in to the ERP stand-in as the login form does.</summary>
+    Public Sub Angemeldet()
+        Datenbank_Bereit()
+        If mdlBPNext.BPapp Is Nothing Then
+            Assert.True(mdlBPNext.BPInitialisieren("Admin", "", "DEMO", "Demo GmbH", "NEXT"))
+            Assert.True(mdlSellaTix.BPTabellen_Initialisieren())
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Presses <see cref="Antwort"/> (or the first button) in every message box that the program
+    ''' shows and keeps its text in <see cref="Meldungen"/>.
+    ''' </summary>
+    Public Sub Meldungsfenster_Beantworten()
+        If Waechter IsNot Nothing Then Exit Sub
+        Waechter = New System.Threading.Timer(AddressOf Meldungsfenster_Pruefen, Nothing, 200, 200)
+    End Sub
+
+    Private Sub Meldungsfenster_Pruefen(state As Object)
+        Dim Offen As Form() = {}
+        Try
+            Offen = Application.OpenForms.Cast(Of Form).ToArray
+        Catch ex As Exception
+        End Try
+        For Each frm In Offen
+            If frm.GetType.Name <> "MessageBoxForm" OrElse Not frm.IsHandleCreated Then Continue For
+            Dim Typ = frm.GetType
+            Dim Text = CStr(Typ.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
+            Dim Knoepfe = CType(Typ.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), Button())
+            Dim Knopf = Knoepfe.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.DialogResult = Antwort)
+            If Knopf Is Nothing Then Knopf = Knoepfe.First(Function(b) b IsNot Nothing)
+            SyncLock Meldungen
+                If Meldungen.Count = 0 OrElse Not Meldungen.Last Is Text Then Meldungen.Add(Text)
+            End SyncLock
+            frm.BeginInvoke(New MethodInvoker(AddressOf Knopf.PerformClick))
+        Next
+    End Sub
+
+    ''' <summary>True when a message box with this text part was shown since the list was cleared.</summary>
+    Public Function Gemeldet(Textteil As String) As Boolean
+        SyncLock Meldungen
+            Return Meldungen.Any(Function(m) m.Contains(Textteil))
+        End SyncLock
+    End Function
+
+    ''' <summary>Lets queued window messages run, for this many milliseconds.</summary>
+    Public Sub Warten(Millisekunden As Integer)
+        Dim Ende = Now.AddMilliseconds(Millisekunden)
+        Do While Now < Ende
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+End Module
