@@ -1,0 +1,281 @@
+' Stand-in for the controls of PureComponents.EntrySet.Controls: a small working replacement written
+' from the callers in src/. Each control is the matching WinForms control plus the extra properties
+' the forms set; a style's colour/font is shown by the control (also when changed later).
+Imports System.Collections
+Imports System.ComponentModel
+Imports System.Drawing
+
+Namespace PureComponents.EntrySet.Controls
+
+    Friend Module StilHilfe
+        ''' <summary>Zeigt Hintergrundfarbe und Schrift eines Stils am Steuerelement (leere Werte bleiben unberührt).</summary>
+        Sub Zeigen(ctl As System.Windows.Forms.Control, s As FarbStil)
+            If s Is Nothing Then Return
+            If Not s.BackColor.IsEmpty Then ctl.BackColor = s.BackColor
+            If s.Font IsNot Nothing Then ctl.Font = s.Font
+        End Sub
+    End Module
+
+    Public Class Label
+        Inherits System.Windows.Forms.Label
+        Implements ISupportInitialize
+        Private _Style As LabelStyle
+
+        Public Sub New()
+            Style = New LabelStyle
+        End Sub
+
+        Public Property Style As LabelStyle
+            Get
+                Return _Style
+            End Get
+            Set(value As LabelStyle)
+                If _Style IsNot Nothing Then RemoveHandler _Style.Geaendert, AddressOf StilZeigen
+                _Style = value
+                If _Style IsNot Nothing Then AddHandler _Style.Geaendert, AddressOf StilZeigen
+                StilZeigen(Nothing, Nothing)
+            End Set
+        End Property
+
+        Private Sub StilZeigen(sender As Object, e As EventArgs)
+            StilHilfe.Zeigen(Me, _Style)
+            If _Style IsNot Nothing AndAlso _Style.BorderStyle <> PureComponents.EntrySet.BorderStyle.None Then
+                MyBase.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+            End If
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class Button
+        Inherits System.Windows.Forms.Button
+        Implements ISupportInitialize
+        Private _Style As ButtonStyle
+
+        Public Sub New()
+            Style = New ButtonStyle
+        End Sub
+
+        Public Property Description As Object
+
+        Public Property Style As ButtonStyle
+            Get
+                Return _Style
+            End Get
+            Set(value As ButtonStyle)
+                If _Style IsNot Nothing Then RemoveHandler _Style.Geaendert, AddressOf StilZeigen
+                _Style = value
+                If _Style IsNot Nothing Then AddHandler _Style.Geaendert, AddressOf StilZeigen
+                StilZeigen(Nothing, Nothing)
+            End Set
+        End Property
+
+        Private Sub StilZeigen(sender As Object, e As EventArgs)
+            StilHilfe.Zeigen(Me, _Style)
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class EditBox
+        Inherits System.Windows.Forms.TextBox
+        Implements ISupportInitialize
+        Private _Style As EditBoxStyle
+
+        Public Sub New()
+            Style = New EditBoxStyle
+        End Sub
+
+        Public Property Description As Object
+        Public Property HintText As String
+        Public Property LeftMark As Mark = New Mark
+        Public Property RightMark As Mark = New Mark
+        Public Property ScreenTip As ScreenTip
+        Public Property StickyLabel As StickyLabel
+
+        Public Property Style As EditBoxStyle
+            Get
+                Return _Style
+            End Get
+            Set(value As EditBoxStyle)
+                If _Style IsNot Nothing Then RemoveHandler _Style.Geaendert, AddressOf StilZeigen
+                _Style = value
+                If _Style IsNot Nothing Then AddHandler _Style.Geaendert, AddressOf StilZeigen
+                StilZeigen(Nothing, Nothing)
+            End Set
+        End Property
+
+        Private Sub StilZeigen(sender As Object, e As EventArgs)
+            StilHilfe.Zeigen(Me, _Style)
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class CheckBox
+        Inherits System.Windows.Forms.CheckBox
+        Private _Style As CheckBoxStyle
+
+        Public Property Description As Object
+
+        Public Property Style As CheckBoxStyle
+            Get
+                Return _Style
+            End Get
+            Set(value As CheckBoxStyle)
+                _Style = value
+                If value IsNot Nothing AndAlso value.LabelStyle IsNot Nothing AndAlso value.LabelStyle.Font IsNot Nothing Then Font = value.LabelStyle.Font
+            End Set
+        End Property
+
+        ''' <summary>Gleich Checked.</summary>
+        Public Property Value As Boolean
+            Get
+                Return Checked
+            End Get
+            Set(value As Boolean)
+                Checked = value
+            End Set
+        End Property
+    End Class
+
+    Public Class RadioButton
+        Inherits System.Windows.Forms.RadioButton
+        Implements ISupportInitialize
+
+        Public Property Description As Object
+        Public Property Style As CheckBoxStyle
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class ComboBox
+        Inherits System.Windows.Forms.ComboBox
+        Implements ISupportInitialize
+
+        Public Property Description As Object
+        Public Property LeftMark As Mark = New Mark
+        Public Property RightMark As Mark = New Mark
+        Public Property ScreenTip As ScreenTip
+        Public Property StickyLabel As StickyLabel
+        Public Property Style As ComboBoxStyle
+
+        ''' <summary>Anzahl sichtbarer Einträge der Auswahlliste.</summary>
+        Public Property DropDownVisibleItems As Integer
+            Get
+                Return MaxDropDownItems
+            End Get
+            Set(value As Integer)
+                MaxDropDownItems = value
+            End Set
+        End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>Zahleneingabe; NumericUpDown bringt BeginInit/EndInit selbst mit.</summary>
+    Public Class SpinEditBox
+        Inherits System.Windows.Forms.NumericUpDown
+
+        Public Property Description As Object
+        Public Property LeftMark As Mark = New Mark
+        Public Property RightMark As Mark = New Mark
+        Public Property Prefix As String = ""
+        Public Property Suffix As String = ""
+        Public Property ScreenTip As ScreenTip
+        Public Property StickyLabel As StickyLabel
+        Public Property Style As SpinEditBoxStyle
+    End Class
+
+    Public Class GroupBox
+        Inherits System.Windows.Forms.GroupBox
+        Private _Style As GroupBoxStyle
+
+        Public Property Style As GroupBoxStyle
+            Get
+                Return _Style
+            End Get
+            Set(value As GroupBoxStyle)
+                _Style = value
+                If value IsNot Nothing AndAlso value.Font IsNot Nothing Then Font = value.Font
+            End Set
+        End Property
+    End Class
+
+    Public Class TabPage
+        Inherits System.Windows.Forms.TabPage
+        Public Property Style As TabControlStyle
+    End Class
+
+    Public Class TabControl
+        Inherits System.Windows.Forms.TabControl
+        Implements ISupportInitialize
+
+        Public Sub New()
+            Pages = New PageCollection(Me)
+        End Sub
+
+        Public Property Style As TabControlStyle
+        Public ReadOnly Property Pages As PageCollection
+
+        ''' <summary>Die Seiten des Registers (dieselben wie TabPages).</summary>
+        Public Class PageCollection
+            Implements IEnumerable
+            Private ReadOnly _Owner As TabControl
+
+            Friend Sub New(owner As TabControl)
+                _Owner = owner
+            End Sub
+
+            ''' <summary>Fügt die Seiten an; schon enthaltene Seiten bleiben, wo sie sind.</summary>
+            Public Sub AddRange(pages As TabPage())
+                For Each p In pages
+                    If Not _Owner.TabPages.Contains(p) Then _Owner.TabPages.Add(p)
+                Next
+            End Sub
+
+            Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+                Return _Owner.TabPages.GetEnumerator()
+            End Function
+        End Class
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>Trennlinie: eine waagerechte, vertiefte Linie in der Mitte.</summary>
+    Public Class Divider
+        Inherits System.Windows.Forms.Control
+
+        Public Property Style As DividerStyle
+
+        Protected Overrides Sub OnPaint(e As System.Windows.Forms.PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim y = Height \ 2
+            e.Graphics.DrawLine(SystemPens.ControlDark, 0, y, Width, y)
+            e.Graphics.DrawLine(SystemPens.ControlLightLight, 0, y + 1, Width, y + 1)
+        End Sub
+    End Class
+
+    Public Class SystemProgressBar
+        Inherits System.Windows.Forms.ProgressBar
+    End Class
+
+End Namespace
