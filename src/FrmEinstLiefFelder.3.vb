@@ -430,4 +430,45 @@ Partial Public Class FrmEinstLiefFelder
             txtFeldzuweisung.SelectedText = txt
         End If
     End Sub
+    ''' <summary>
+    ''' Called when the form is shown. Nothing on this form keeps a list of its controls (they are
+    ''' reached through AllControls when needed), so there is nothing to collect.
+    ''' </summary>
+    Sub GetAlleFormularControls(Formular As Form)
+    End Sub
+
+    ''' <summary>
+    ''' A locked assignment (GESPERRT) cannot be changed: the notice check box shows and the
+    ''' assignment box takes no typing or dropping.
+    ''' </summary>
+    Sub Formular_CheckGesperrt()
+        chkGesperrt.Visible = chkGesperrt.Checked
+        txtFeldzuweisung.ReadOnly = chkGesperrt.Checked
+        txtFeldzuweisung.AllowDrop = Not chkGesperrt.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Grid column showing the FELDZUWEISUNGEN field Spaltenname, with the header text and width of
+    ''' the built-in layout (DGVFelder_DoubleClick), so a saved layout finds its columns by text.
+    ''' </summary>
+    Function DefineDGVFelderCol(Spaltenname As String) As LightGridColumn
+        Dim Spalte As New LightGridColumn With {.DataField = Spaltenname, .Text = Spaltenname, .Width = 100}
+        Select Case Spaltenname
+            Case "FELDNAME" : Spalte.Text = "Feldname"
+            Case "FELDBESCHREIBUNG" : Spalte.Text = "Feldbeschreibung"
+            Case "ZIELTABELLE" : Spalte.Text = "Zieltabelle"
+            Case "FELDZUWEISUNG" : Spalte.Text = "Feldzuweisung"
+            Case "VORGABE" : Spalte.Text = "Vorgabe"
+            Case "PFLICHT" : Spalte.Text = "Pflicht" : Spalte.Width = 65
+            Case "INAKTIV" : Spalte.Text = "inaktiv" : Spalte.Width = 65
+            Case "GESPERRT" : Spalte.Text = "gesperrt" : Spalte.Width = 65
+            Case "UNTERSCHIED" : Spalte.Text = "Unterschied" : Spalte.Width = 65
+            Case "FELDNOUPDATE" : Spalte.Text = "nicht aktualisieren"
+            Case "FELDLAENGE" : Spalte.Text = "Feldlänge" : Spalte.Width = 70
+            Case "FELDTYP" : Spalte.Text = "Feldtyp" : Spalte.Width = 80
+            Case "CHANGETIME" : Spalte.Text = "geändert"
+            Case "ID", "USEDIDENTIFIERS" : Spalte.Width = 0
+        End Select
+        Return Spalte
+    End Function
 End Class

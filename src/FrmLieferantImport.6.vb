@@ -223,7 +223,7 @@ Partial Public Class FrmLieferantImport
 
         Protokoll.WriteEntryProcedure("Zeit für Felder einlesen: " & StopUhr.ElapsedMilliseconds.ToString)
 
-        Startzeit_Vorgang = Timer
+        Startzeit_Vorgang = DateAndTime.Timer
         ' ab diesem Zeitpunkt gibt es alle Originalwerte = und können auch Funktionen ausgeführt werden.
 
         LL.Fields.Clear()
@@ -1551,6 +1551,64 @@ ENDE_Destroy:
 SCHWERERFEHLER:
         Protokoll.WriteErrorEntry("Gravierender Fehler!")
         e.Result = 50
+    End Sub
+
+    ''' <summary>
+    ''' Puts the current article record into edit mode. A failure is logged.
+    ''' </summary>
+    Private Sub BPArtikel_Edit()
+        Try
+            BPArtikel.Edit()
+        Catch ex As Exception
+            Protokoll.WriteErrorEntry("BPArtikel_Edit: " & StringNOTDBNull(BPARTIKEL_ARTNR.Text, "") & " - " & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Puts the current supplier record of BPArtikellieferanten into edit mode. A failure is logged.
+    ''' </summary>
+    Private Sub BPArtikellieferanten_Edit()
+        Try
+            BPArtikellieferanten.Edit()
+        Catch ex As Exception
+            Protokoll.WriteErrorEntry("BPArtikellieferanten_Edit: " & StringNOTDBNull(BPArtikellieferanten_ArtNr.Text, "") & "/" & StringNOTDBNull(BPArtikellieferanten_AdrNr.Text, "") & " - " & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Puts the current supplier record of BPArtikellieferanten2 into edit mode. A failure is logged.
+    ''' </summary>
+    Private Sub BPArtikellieferanten2_Edit()
+        Try
+            BPArtikellieferanten2.Edit()
+        Catch ex As Exception
+            Protokoll.WriteErrorEntry("BPArtikellieferanten2_Edit: " & StringNOTDBNull(BPArtikellieferanten2_ArtNr.Text, "") & "/" & StringNOTDBNull(BPArtikellieferanten2_AdrNr.Text, "") & " - " & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Clears StdKz on every supplier row of the article (BPArtikellieferanten, index ArtNrAdrNr),
+    ''' so the caller can then set it on exactly one supplier. The cursor is left after the
+    ''' article's rows; the caller selects and positions again.
+    ''' </summary>
+    Private Sub BPArtikellieferantenRemoveStdkz(ByVal Artikelnummer As String)
+        Try
+            BPArtikellieferanten.Indices("ArtNrAdrNr").Select()
+            BPArtikellieferanten.SetKey()
+            BPArtikellieferanten_ArtNr.AsString = Artikelnummer
+            BPArtikellieferanten.KeyFieldCount = 1
+            BPArtikellieferanten.GotoKey()
+            Do While BPArtikellieferanten.Eof = False AndAlso BPArtikellieferanten_ArtNr.AsString = Artikelnummer
+                If BooleanNotDBnull(BPArtikellieferanten.Fields("StdKz").Value) Then
+                    BPArtikellieferanten_Edit()
+                    BPArtikellieferanten.Fields("StdKz").Value = False
+                    BPArtikellieferanten.Post()
+                End If
+                BPArtikellieferanten.Next()
+            Loop
+        Catch ex As Exception
+            Protokoll.WriteErrorEntry("BPArtikellieferantenRemoveStdkz: " & Artikelnummer & " - " & ex.Message)
+        End Try
     End Sub
 
 End Class
