@@ -12,6 +12,8 @@ Public Module TestUmgebung
     Public ReadOnly Meldungen As New List(Of String)
     ''' <summary>The button that the watcher presses in the next message boxes (if the box has it).</summary>
     Public Antwort As DialogResult = DialogResult.OK
+    ''' <summary>The text that the watcher types into the next input box (InputBox).</summary>
+    Public Eingabe As String = ""
     Private Waechter As System.Threading.Timer
     Private Datenordner As String
 
@@ -52,6 +54,14 @@ Public Module TestUmgebung
         Catch ex As Exception
         End Try
         For Each frm In Offen
+            If frm.GetType Is GetType(Form) AndAlso frm.Visible AndAlso frm.Controls.OfType(Of TextBox).Any Then
+                Dim Feld = frm.Controls.OfType(Of TextBox).First
+                frm.BeginInvoke(New MethodInvoker(Sub()
+                                                      Feld.Text = Eingabe
+                                                      CType(frm.AcceptButton, Button).PerformClick()
+                                                  End Sub))
+                Continue For
+            End If
             If frm.GetType.Name <> "MessageBoxForm" OrElse Not frm.IsHandleCreated Then Continue For
             Dim Typ = frm.GetType
             Dim Text = CStr(Typ.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
@@ -64,6 +74,29 @@ Public Module TestUmgebung
             frm.BeginInvoke(New MethodInvoker(AddressOf Knopf.PerformClick))
         Next
     End Sub
+
+    ''' <summary>Calls a (private) member of a form, as its event would.</summary>
+    Public Function Aufrufen(Ziel As Object, Name As String, ParamArray Argumente As Object()) As Object
+        Return Ziel.GetType.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static).Invoke(Ziel, Argumente)
+    End Function
+
+    ''' <summary>
+    ''' Creates a supplier through the programme settings ("Neu" on the suppliers page), unless one
+    ''' with this name exists, and returns its ID.
+    ''' </summary>
+    Public Function Lieferant_Anlegen(Name As String) As Integer
+        Datenbank_Bereit()
+        Dim ID = FBGetLongVALUE("Select ID from Lieferanten where Lieferantname='" & Name & "';", Nothing)
+        If ID = 0 Then
+            Dim Seite As New FrmEinstAllgLief
+            Seite.Show()
+            Eingabe = Name
+            Aufrufen(Seite, "CmdNeu_Click", Seite, EventArgs.Empty)
+            Seite.Close()
+            ID = FBGetLongVALUE("Select ID from Lieferanten where Lieferantname='" & Name & "';", Nothing)
+        End If
+        Return CInt(ID)
+    End Function
 
     ''' <summary>True when a message box with this text part was shown since the list was cleared.</summary>
     Public Function Gemeldet(Textteil As String) As Boolean
