@@ -19,7 +19,7 @@ Public Class FrmEinstAllgBPFelder
     Private Sub BPFelder_anzeigen()
         DGVBPFelder.DataSource = Nothing
         If Not FBExistsTable("BPFELDER") Then Exit Sub
-        FBFillDataset("BPFELDER", FBDataAdapter_BPFelder, "", "Select * from BPFELDER")
+        FBFillDataset("BPFELDER", FBDataAdapter_BPFelder, "", "Select * from BPFELDER order by TABELLE, FELDNAME")
         If FBDataset.Tables.Contains("BPFELDER") Then
             DGVBPFelder.DataSource = FBDataset.Tables("BPFELDER")
         End If

@@ -49,7 +49,8 @@ Public Class FrmEinstReorgFBSql
             Try
                 If Not WarOffen Then Verbindung.Open()
                 Using Cmd As New FbCommand(SQL, Verbindung)
-                    lblErgebnis.Text = Cmd.ExecuteNonQuery() & " Datensätze geändert"
+                    Dim Anzahl As Integer = Cmd.ExecuteNonQuery()
+                    lblErgebnis.Text = If(Anzahl >= 0, Anzahl & " Datensätze geändert", "ausgeführt")
                 End Using
                 Protokoll.WriteEntry("DBView: " & SQL, 999)
             Catch ex As Exception

@@ -276,6 +276,9 @@ Namespace PureComponents.EntrySet.Controls
 
     Public Class SystemProgressBar
         Inherits System.Windows.Forms.ProgressBar
+        Public Sub New()
+            SetStyle(System.Windows.Forms.ControlStyles.SupportsTransparentBackColor, True)
+        End Sub
     End Class
 
 End Namespace
