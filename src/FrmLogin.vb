@@ -22,9 +22,9 @@ Public Class FrmLogin
 
     Private Sub FrmLogin_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
-            ' The splash may already be closed when the login closes, so any exception from Hide
-            ' is ignored.
-            FrmSplashScreen.Hide()
+            ' Closing the login (also by its window's close box) ends the program with the splash.
+            ' The splash may already be closed when the login closes, so any exception is ignored.
+            FrmSplashScreen.Close()
         Catch ex As Exception
 
         End Try
@@ -34,11 +34,12 @@ Public Class FrmLogin
 
         CmdDiag.Visible = IsIde()
 
-        ' The base height hides LblAccessGefunden at y=157. The extra 45 pixels show it only when
-        ' neither Access nor the connectivity component is found.
-        Me.Size = New Size(505, 195)
+        ' The base height ends above LblAccessGefunden. It is shown only when neither Access nor
+        ' the connectivity component is found. Measured from the controls, as the font may have
+        ' scaled them.
+        Me.ClientSize = New Size(CmdOK.Right + 10, LblAccessGefunden.Top)
         If CheckIfAccessIsInstalled() = False AndAlso DataAccessConnectivityIsInstalled() = False Then
-            Me.Size = New Size(505, 195 + 45)
+            Me.ClientSize = New Size(CmdOK.Right + 10, LblAccessGefunden.Bottom + 10)
         End If
 
         ' Stays True for the whole of Load and is cleared only at its end.
@@ -178,7 +179,10 @@ Public Class FrmLogin
                 End If
                 explorer.WindowStyle = ProcessWindowStyle.Normal
 
-                Process.Start(explorer)
+                Try
+                    Process.Start(explorer)
+                Catch ex As Exception
+                End Try
 
                 Protokoll.WriteEntry("frmlogin_cmdOK: " & Meldung, 999)
                 If MessageBox.Show(Meldung, "Ungültige Lizenz", MessageBoxButtons.OKCancel, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions), False) = DialogResult.Cancel Then

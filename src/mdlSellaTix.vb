@@ -1610,7 +1610,7 @@ LParameterFertig:
             SMTPProtokollParameter.Mailto = FBGetProgrammParameter("MailSMTPEmpfaenger", FBProgramParameterType.STRING)
 
             SMTPProtokollParameter.Prio = MailPriorityEnum.Normal
-            SMTPProtokollParameter.EnableSSL = BooleanNotDBnull(FBGetProgrammParameter("MailSMTPEnableSSL", FBProgramParameterType.BOOLEAN), False)
+            SMTPProtokollParameter.EnableSSL = BooleanNotDBnull(FBGetProgrammParameter("SMTPEnableSSL", FBProgramParameterType.BOOLEAN), False)
 
         Catch ex As Exception
             Meldung = "Ein Fehler ist beim Zusammenstellen der Protokollparameter aufgetreten: " + ex.Message
