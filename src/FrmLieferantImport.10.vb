@@ -415,9 +415,9 @@ weiter_mit_naechstem_Satz:
 
     Private Sub CmdZwischenablage_Click(sender As Object, e As EventArgs) Handles CmdZwischenablage.Click
         Try
-            ' Mid from position 26 drops the first 25 characters of the label. A shorter text
-            ' gives an empty string.
-            My.Computer.Clipboard.SetText(Mid(lblStartparameter.Text, 26))
+            ' Mid from position 27 drops the heading and its line break, the first 26 characters
+            ' of the label. A shorter text gives an empty string.
+            My.Computer.Clipboard.SetText(Mid(lblStartparameter.Text, 27))
             Meldung = "Der Aufrufparameter wurde in die Zwischenablage kopiert."
         Catch ex As Exception
             Meldung = "Der Aufrufparameter konnte nicht in die Zwischenablage kopiert werden."

@@ -44,6 +44,7 @@ Partial Public Class FrmLieferantImport
                 GoTo komplett_abbrechen
             Else
                 MessageBox.Show("Es ist nichts angehakt, was getan werden soll... Bitte mind. 1 Auswahl treffen.", "Nichts ausgewählt...", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                CmdSchliessen.Enabled = True
                 Exit Sub
             End If
         End If

@@ -1183,7 +1183,7 @@ BARCDPRÜFEN:
                     BPArtikellieferanten.GotoKey()
 
                     Do While BPArtikellieferanten.Eof = False And BPArtikellieferanten_ArtNr.AsString = S_Artikelnummer_Neu
-                        If DoubleNOTDBNull(BPArtikellieferanten.Fields("EK0.Preis").Value, 0) < D_Bias_Preis Then S_Lieferant_mit_billigstem_KonditionsPreis = BPArtikellieferanten_AdrNr.Text
+                        If DoubleNOTDBNull(BPArtikellieferanten.Fields("EK0.Preis").Value, 0) < D_Bias_Preis Then S_Lieferant_mit_billigstem_KonditionsPreis = BPArtikellieferanten_AdrNr.Text : D_Bias_Preis = DoubleNOTDBNull(BPArtikellieferanten.Fields("EK0.Preis").Value, 0)
 
                         BPArtikellieferanten.Next()
                     Loop
@@ -1219,7 +1219,7 @@ BARCDPRÜFEN:
                     BPArtikellieferanten.KeyFieldCount = 1
                     BPArtikellieferanten.GotoKey()
                     Do While BPArtikellieferanten.Eof = False And BPArtikellieferanten_ArtNr.AsString = S_Artikelnummer_Neu
-                        If DoubleNOTDBNull(BPArtikellieferanten.Fields("EK0.Preis").Value, 0) > D_Bias_Preis Then S_Lieferant_mit_billigstem_KonditionsPreis = BPArtikellieferanten_AdrNr.Text
+                        If DoubleNOTDBNull(BPArtikellieferanten.Fields("EK0.Preis").Value, 0) > D_Bias_Preis Then S_Lieferant_mit_billigstem_KonditionsPreis = BPArtikellieferanten_AdrNr.Text : D_Bias_Preis = DoubleNOTDBNull(BPArtikellieferanten.Fields("EK0.Preis").Value, 0)
 
                         BPArtikellieferanten.Next()
                     Loop

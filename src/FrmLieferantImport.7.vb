@@ -224,8 +224,9 @@ Partial Public Class FrmLieferantImport
         '----------------------------------------------------
         StatistikDateiName = "\Statistik\Statistik"
         StatistikDateiName = StatistikDateiName & " " & Now.ToString & ".txt"
-        ' Colons from the time are not allowed in Windows file names, so they become dashes.
-        StatistikDateiName = Replace(StatistikDateiName, ":", "-")
+        ' Colons and slashes from the time are not allowed in file names, so they become dashes.
+        StatistikDateiName = Replace(Replace(StatistikDateiName, ":", "-"), "/", "-")
+        Directory.CreateDirectory(CommonAppDataFolder & "\Statistik")
         ' Appending means a second run with the same timestamp adds to the existing file instead
         ' of overwriting it.
         My.Computer.FileSystem.WriteAllText(CommonAppDataFolder & StatistikDateiName, Statistiktext, True)
