@@ -355,12 +355,12 @@ weiter_mit_naechstem_Satz:
 
         'Leeren des Datasets
         Try
-            If Not IsNothing(FBDataset.Tables("LIEFERANTZUBEHOER")) Then FBDataset.Tables("LIEFERANTZUBEHOER").Clear()
+            If Not IsNothing(FBDataset.Tables("ZUBEHOER")) Then FBDataset.Tables("ZUBEHOER").Clear()
         Catch ex As Exception
         End Try
 
         Try
-            If Not IsNothing(FBDataset.Tables("LIEFERANTZUBEHOER")) Then FBDataset.Tables("LIEFERANTZUBEHOER").Dispose()
+            If Not IsNothing(FBDataset.Tables("ZUBEHOER")) Then FBDataset.Tables("ZUBEHOER").Dispose()
         Catch ex As Exception
         End Try
 

@@ -14,13 +14,13 @@ Partial Public Class FrmLieferantImport
         ' Clear and Dispose each have their own Try so that Dispose still runs when Clear fails.
         ' Failures are ignored, including a missing table, where Tables() returns Nothing.
         Try
-            FBDataset.Tables("LIEFERANTDOKUMENTE").Clear()
+            FBDataset.Tables("DOKUMENTE").Clear()
         Catch ex As Exception
 
         End Try
 
         Try
-            FBDataset.Tables("LIEFERANTDOKUMENTE").Dispose()
+            FBDataset.Tables("DOKUMENTE").Dispose()
         Catch ex As Exception
 
         End Try
