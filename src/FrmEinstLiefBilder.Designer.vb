@@ -33,6 +33,8 @@ Partial Class FrmEinstLiefBilder
         Me.lblLokaldateiBilderQuote = New System.Windows.Forms.Label()
         Me.txtLokaldateiBilderQuote = New System.Windows.Forms.TextBox()
         Me.chkLokaldateiBilderHasHeader = New System.Windows.Forms.CheckBox()
+        Me.lblLokaldateiBilderCode = New System.Windows.Forms.Label()
+        Me.ComboLokaldateiBilderCode = New System.Windows.Forms.ComboBox()
         Me.lblLokaldateiBilderArtNr = New System.Windows.Forms.Label()
         Me.txtLokaldateiBilderArtNr = New System.Windows.Forms.TextBox()
         Me.lblWebBild1 = New System.Windows.Forms.Label()
@@ -149,6 +151,19 @@ Partial Class FrmEinstLiefBilder
         Me.chkLokaldateiBilderHasHeader.Size = New System.Drawing.Size(130, 20)
         Me.chkLokaldateiBilderHasHeader.TabIndex = 10
         Me.chkLokaldateiBilderHasHeader.Text = "Kopfzeile vorhanden"
+        '
+        'lblLokaldateiBilderCode
+        '
+        Me.lblLokaldateiBilderCode.Location = New System.Drawing.Point(640, 75)
+        Me.lblLokaldateiBilderCode.Name = "lblLokaldateiBilderCode"
+        Me.lblLokaldateiBilderCode.Size = New System.Drawing.Size(40, 17)
+        Me.lblLokaldateiBilderCode.Text = "Code"
+        '
+        'ComboLokaldateiBilderCode
+        '
+        Me.ComboLokaldateiBilderCode.Location = New System.Drawing.Point(680, 72)
+        Me.ComboLokaldateiBilderCode.Name = "ComboLokaldateiBilderCode"
+        Me.ComboLokaldateiBilderCode.Size = New System.Drawing.Size(70, 21)
         '
         'lblLokaldateiBilderArtNr
         '
@@ -422,6 +437,8 @@ Partial Class FrmEinstLiefBilder
         Me.Controls.Add(Me.txtLokaldateiBilderArtNr)
         Me.Controls.Add(Me.lblLokaldateiBilderArtNr)
         Me.Controls.Add(Me.chkLokaldateiBilderHasHeader)
+        Me.Controls.Add(Me.lblLokaldateiBilderCode)
+        Me.Controls.Add(Me.ComboLokaldateiBilderCode)
         Me.Controls.Add(Me.txtLokaldateiBilderQuote)
         Me.Controls.Add(Me.lblLokaldateiBilderQuote)
         Me.Controls.Add(Me.txtLokaldateiBilderTrenner)
@@ -448,6 +465,8 @@ Partial Class FrmEinstLiefBilder
     Friend WithEvents lblLokaldateiBilderQuote As System.Windows.Forms.Label
     Friend WithEvents txtLokaldateiBilderQuote As System.Windows.Forms.TextBox
     Friend WithEvents chkLokaldateiBilderHasHeader As System.Windows.Forms.CheckBox
+    Friend WithEvents lblLokaldateiBilderCode As System.Windows.Forms.Label
+    Friend WithEvents ComboLokaldateiBilderCode As System.Windows.Forms.ComboBox
     Friend WithEvents lblLokaldateiBilderArtNr As System.Windows.Forms.Label
     Friend WithEvents txtLokaldateiBilderArtNr As System.Windows.Forms.TextBox
     Friend WithEvents lblWebBild1 As System.Windows.Forms.Label

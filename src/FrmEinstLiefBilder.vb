@@ -4,7 +4,7 @@ Imports System.IO
 
 ''' <summary>
 ''' Supplier settings page "Bilder": the parameters that the picture import reads
-''' (IMPORTBILDER, LOKALDATEIBILDER[TYP/TRENNER/QUOTE/HASHEADER], LOKALDATEIBILDERARTNR, WEBBILDn,
+''' (IMPORTBILDER, LOKALDATEIBILDER[TYP/TRENNER/QUOTE/HASHEADER/CODE], LOKALDATEIBILDERARTNR, WEBBILDn,
 ''' LOKALBILDn). Control names give the LIEFPARAMETER names (Pure_Formularfelder_Laden/_Schreiben).
 ''' The formula boxes work like those of the Dokumente page: drop a column from the preview,
 ''' double-click to mark a box, the marked box is evaluated against the preview row.

@@ -19,6 +19,8 @@ Partial Public Class FrmEinstLiefFelder
         ' Writes to the same table and connection that Load reads from, so the two calls must keep
         ' the same arguments.
         Pure_Formularfelder_Schreiben(Me, "LIEFPARAMETER", FB_CON_LieferantTabelle, Nothing)
+        ' The assignment box is "indirekt": the open row's formula and flags are saved here.
+        FeldzuweisungSpeichern()
 
         ' Reading My.Forms.FrmVorschau creates the default instance if none exists; Close is only
         ' called when the preview is showing.

@@ -1724,8 +1724,7 @@ LParameterFertig:
     End Sub
     ''' <summary>
     ''' Reads the import settings for the file kind in Tabelle from the open supplier database. File
-    ''' name, delimiter, type, header and quote use keys built from Tabelle. Variant and code page
-    ''' always come from the LOKALDATEIFELDER keys.
+    ''' name, delimiter, type, header, quote, variant and code page use keys built from Tabelle.
     ''' </summary>
     Public Function GetQuelldateiCSVIWerte(ByVal Tabelle As String, Optional Zieltabellname As String = "LIEFERANT") As Sylvan_CSVImportDateiParams
         Dim dd As String
@@ -1750,7 +1749,7 @@ LParameterFertig:
         ret.HasHeader = FBGetProgrammParameter("LOKALDATEI" + Tabelle + "HASHEADER", FBProgramParameterType.BOOLEAN, "LIEFPARAMETER", FB_CON_LieferantTabelle)
         ret.Quote = CStr(FBGetProgrammParameter("LOKALDATEI" + Tabelle + "QUOTE", FBProgramParameterType.STRING, "LIEFPARAMETER", FB_CON_LieferantTabelle))
         Dim Variante As String
-        Variante = FBGetProgrammParameter("LOKALDATEIFELDERVAR", FBProgramParameterType.STRING, "LIEFPARAMETER", FB_CON_LieferantTabelle)
+        Variante = FBGetProgrammParameter("LOKALDATEI" + Tabelle + "VAR", FBProgramParameterType.STRING, "LIEFPARAMETER", FB_CON_LieferantTabelle)
         Variante = Variante.ToUpper
         ' Only VAR 2, in any case, selects variant 2. Every other value, including empty, gives
         ' variant 1.
@@ -1761,7 +1760,7 @@ LParameterFertig:
         End If
 
         Dim CodeSeite As String
-        CodeSeite = FBGetProgrammParameter("LOKALDATEIFELDERCODE", FBProgramParameterType.STRING, "LIEFPARAMETER", FB_CON_LieferantTabelle)
+        CodeSeite = FBGetProgrammParameter("LOKALDATEI" + Tabelle + "CODE", FBProgramParameterType.STRING, "LIEFPARAMETER", FB_CON_LieferantTabelle)
         CodeSeite = CodeSeite.ToUpper
         Select Case CodeSeite
             Case "437"

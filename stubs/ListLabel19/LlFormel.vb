@@ -3,8 +3,7 @@
 ' Values: text ("..." or '...'), numbers (Double, "." as decimal point), True/False, dates.
 ' Operators: + (text joins, numbers add), - * /, = <> < > <= >=, And Or Not, parentheses.
 ' Functions: Now(), Left$(text, n), Val(text).
-' Names are the variables (and, when asked, the fields); "Tabelle.Spalte" finds "Spalte" when only
-' that is defined (LIEFERANT.Artikelnummer for the price-list column Artikelnummer).
+' Names are the variables (and, when asked, the fields).
 Imports System.Globalization
 
 Namespace combit.ListLabel19
@@ -224,10 +223,7 @@ Namespace combit.ListLabel19
 
         Private Function NamensWert(name As String) As Object
             Dim w As Object = Nothing
-            If Not Suchen(name, w) Then
-                Dim Punkt As Integer = name.IndexOf("."c)
-                If Punkt < 0 OrElse Not Suchen(name.Substring(Punkt + 1), w) Then Throw New Exception("Unbekannter Name: " & name)
-            End If
+            If Not Suchen(name, w) Then Throw New Exception("Unbekannter Name: " & name)
             If IsNothing(w) OrElse IsDBNull(w) Then Return ""
             If TypeOf w Is String OrElse TypeOf w Is Boolean OrElse TypeOf w Is Date Then Return w
             If IsNumeric(w) Then Return Convert.ToDouble(w)

@@ -44,6 +44,49 @@ Namespace PureComponents.EntrySet.Controls
             End If
         End Sub
 
+        ' Mono lays out anchored controls only while they are visible and freezes a hidden one where it
+        ' stands: a hidden label keeps its distance to the right and bottom edge of its parent here.
+        Private _Sichtbar As Boolean = True
+        Private _Eltern As System.Windows.Forms.Control
+        Private _Abstand As Size
+
+        Private Sub Abstand_merken()
+            If _Eltern IsNot Nothing Then _Abstand = New Size(_Eltern.DisplayRectangle.Width - Right, _Eltern.DisplayRectangle.Height - Bottom)
+        End Sub
+
+        Protected Overrides Sub SetVisibleCore(value As Boolean)
+            If _Sichtbar And Not value Then Abstand_merken()
+            _Sichtbar = value
+            MyBase.SetVisibleCore(value)
+        End Sub
+
+        ' Mono cannot shrink a window to 0 x 0 and gives it back its size: a label collapsed so is hidden.
+        Protected Overrides Sub SetBoundsCore(x As Integer, y As Integer, width As Integer, height As Integer, specified As System.Windows.Forms.BoundsSpecified)
+            MyBase.SetBoundsCore(x, y, width, height, specified)
+            If width = 0 And height = 0 Then Visible = False
+        End Sub
+
+        Protected Overrides Sub ScaleControl(factor As SizeF, specified As System.Windows.Forms.BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            _Abstand = New Size(CInt(_Abstand.Width * factor.Width), CInt(_Abstand.Height * factor.Height))
+        End Sub
+
+        Protected Overrides Sub OnParentChanged(e As EventArgs)
+            MyBase.OnParentChanged(e)
+            If _Eltern IsNot Nothing Then RemoveHandler _Eltern.Layout, AddressOf ElternLayout
+            _Eltern = Parent
+            If _Eltern IsNot Nothing Then AddHandler _Eltern.Layout, AddressOf ElternLayout
+            Abstand_merken()
+        End Sub
+
+        Private Sub ElternLayout(sender As Object, e As System.Windows.Forms.LayoutEventArgs)
+            If _Sichtbar Then Return
+            Dim r = _Eltern.DisplayRectangle, b = Bounds
+            If (Anchor And System.Windows.Forms.AnchorStyles.Right) <> 0 Then If (Anchor And System.Windows.Forms.AnchorStyles.Left) <> 0 Then b.Width = r.Width - _Abstand.Width - b.X Else b.X = r.Width - _Abstand.Width - b.Width
+            If (Anchor And System.Windows.Forms.AnchorStyles.Bottom) <> 0 Then If (Anchor And System.Windows.Forms.AnchorStyles.Top) <> 0 Then b.Height = r.Height - _Abstand.Height - b.Y Else b.Y = r.Height - _Abstand.Height - b.Height
+            Bounds = b
+        End Sub
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit

@@ -574,7 +574,11 @@ Namespace PureComponents.EntrySet.Lists
             Next
             If c Is Nothing Then Return
             _Letzte = r
-            Tabelle.CurrentCell = r.Zeile.Cells(c.Index)
+            Try
+                Tabelle.CurrentCell = r.Zeile.Cells(c.Index)
+            Catch ex As ArgumentOutOfRangeException
+                ' Mono fails scrolling to the row when the grid is too low for one row; the cell is current by then.
+            End Try
             r.Zeile.Cells(c.Index).Selected = True
         End Sub
 
