@@ -156,7 +156,7 @@ Public Class FrmEinstAllgWartung
         BGW.ReportProgress(100, bgwp)
         bgwp.Art = BGWProgressArt.MELDUNG
         bgwp.Meldung = Size & " Artikel geprüft - FERTIG."
-        BGW.ReportProgress(CInt(iCounter * 100 / Size), bgwp)
+        BGW.ReportProgress(100, bgwp)
         ' RunWorkerCompleted treats any Result other than 100 as a failure. Only a loop that ran
         ' to the end sets it.
         e.Result = 100
