@@ -73,7 +73,7 @@ Public Class LieferanteneinstellungenTests
 
     <Fact>
     Public Sub Download_laedt_Preisliste_vom_HTTP_Server()
-        Dim f = Einstellungen("DOWNLOAD")
+        Dim f = Einstellungen("LADEN")
         Dim Ordner = CommonAppDataFolder & "\preise\" ' named with backslashes, as the program builds folder paths
         Directory.CreateDirectory(Ordner)
         Dim Frei As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
@@ -93,9 +93,9 @@ Public Class LieferanteneinstellungenTests
         Dim d = CType(Einstform, FrmEinstLiefDownload)
         d.txtWebDownloadPreisliste.Text = "p.csv;http://127.0.0.1:" & Port & "/preise.csv"
         d.txtLokalordnerPreise.Text = Ordner
-        d.cmdPreislisteDownload.PerformClick()
+        Aufrufen(d, "CmdPreislisteDownload_Click", d.cmdPreislisteDownload, EventArgs.Empty)
         Server.Stop()
-        Assert.True(Gemeldet("1 Datei erfolgreich geladen."))
+        Assert.True(Gemeldet("1 Datei erfolgreich geladen."), String.Join(" | ", Meldungen))
         Assert.StartsWith("Artikelnummer;Preis", File.ReadAllText(Ordner & "p.csv"))
         Assert.Equal(Ordner, Parameter("LOKALORDNERPREISE"))
         f.Close()

@@ -14,7 +14,7 @@ Public Module TestUmgebung
     Public Antwort As DialogResult = DialogResult.OK
     ''' <summary>The text that the watcher types into the next input box (InputBox).</summary>
     Public Eingabe As String = ""
-    Private Waechter As System.Threading.Timer
+    Private Waechter As Threading.Thread
     Private Datenordner As String
 
     ''' <summary>A data folder of its own for this test run, with the main database connected.</summary>
@@ -44,10 +44,17 @@ Public Module TestUmgebung
     ''' </summary>
     Public Sub Meldungsfenster_Beantworten()
         If Waechter IsNot Nothing Then Exit Sub
-        Waechter = New System.Threading.Timer(AddressOf Meldungsfenster_Pruefen, Nothing, 200, 200)
+        ' A background thread (not a timer) so that unloading the test domain does not wait for it.
+        Waechter = New Threading.Thread(Sub()
+                                            Do
+                                                Threading.Thread.Sleep(200)
+                                                Meldungsfenster_Pruefen()
+                                            Loop
+                                        End Sub) With {.IsBackground = True}
+        Waechter.Start()
     End Sub
 
-    Private Sub Meldungsfenster_Pruefen(state As Object)
+    Private Sub Meldungsfenster_Pruefen()
         Dim Offen As Form() = {}
         Try
             Offen = Application.OpenForms.Cast(Of Form).ToArray
