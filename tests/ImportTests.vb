@@ -20,7 +20,7 @@ Public Class ImportTests
         AktuellerLieferantKuerzel = FBGetOneStringValue("Select Kuerzel from Lieferanten where ID=" & ID, "")
         Assert.True(FBLieferantTabelleOeffnen(ID))
         If GetFXFormel_Wunsch("BEZ1", "ARTIKEL") = "" Then Feldzuweisungsliste_BP_aktualisieren(New List(Of String) From {"ARTIKEL", "ARTIKELLIEFERANTEN"})
-        For Each z In {"ARTIKEL|ARTNR|BESTNR|FALSE", "ARTIKEL|BEZ1|BEZ|TRUE", "ARTIKEL|SUCHBEG|""WT-"" + BESTNR|FALSE", "ARTIKELLIEFERANTEN|EK0.PREIS|Val(PREIS)|TRUE"}
+        For Each z In {"ARTIKEL|ARTNR|BESTNR|FALSE", "ARTIKEL|BEZ1|BEZ|TRUE", "ARTIKEL|SUCHBEG|""WT-"" + BESTNR|FALSE", "ARTIKELLIEFERANTEN|EK0.PREIS|PREIS|TRUE"}
             Zuweisen(z.Split("|"c))
         Next
         For Each p In {"BPADRNR=70001", "ARTIKUEBERNEHMEN=True", "LOKALDATEIFELDER=" & Datei, "LOKALDATEIFELDERTYP=csv", "LOKALDATEIFELDERTRENNER=;", "LOKALDATEIFELDERQUOTE=""", "LOKALDATEIFELDERCODE=UTF8", "STDLIEFERANT=" & Regel}
@@ -109,24 +109,25 @@ Public Class ImportTests
 
     <Fact>
     Public Sub Preisliste_legt_Artikel_an_und_aendert_nur_geaenderte()
-        Dim Datei = Lieferant_Einrichten("PREISLISTE", {"4711;Schraube M4;0.12", "4712;Mutter M4;0.08", "4713;Scheibe M4;0.05"})
+        Dim Datei = Lieferant_Einrichten("PREISLISTE", {"4711;Schraube M4;0,12", "4712;Mutter M4;0,08", "4713;Scheibe M4;0,05"})
         Setzen("StammlagerNichtAnlegen", False)
         For Each z In {"LAGKZ|True", "LAGNR|""1""", "LAGMGE|Val(PREIS) * 100"} : Zuweisen({"ARTIKEL", z.Split("|"c)(0), z.Split("|"c)(1), "FALSE"}) : Next
         Dim f = Importformular()
         Dim Statistik = Importieren(f, f.chkPreisliste)
         Assert.Contains("Alle Artikeldaten wurden eingelesen.", Status(f))
-        Dim a = Artikel("4712")
-        Assert.Equal("Mutter M4", a.Fields("Bez1").AsString)
-        Assert.Equal("WT-4712", a.Fields("SuchBeg").AsString)
+        Dim a = Artikel("4711")
+        Assert.Equal("Schraube M4", a.Fields("Bez1").AsString)
+        Assert.Equal("WT-4711", a.Fields("SuchBeg").AsString)
+        ' The price "0,12" is read with the German decimal comma.
         Dim l = Satz("ArtikelLieferanten", "ArtNrAdrNr", "ArtNr=" & a.Fields("ArtNr").AsString, "AdrNr=70001")
-        Assert.Equal(0.08, CDbl(l.Fields("EK0.Preis").Value))
+        Assert.Equal(0.12, CDbl(l.Fields("EK0.Preis").Value))
         Assert.True(CBool(l.Fields("StdKz").Value))
         Dim Lager = Satz("Lager", "ArtNrLagNr", "ArtNr=" & K & "4712", "LagNr=1")
         Assert.Equal(8.0, CDbl(Lager.Fields("Mge").Value))
         Assert.True(CBool(Lager.Fields("StammLagKz").Value) And CBool(Lager.Fields("StdKz").Value))
         Assert.Contains("Neue Artikel: " & vbNewLine & "--------------" & vbNewLine & K & "4711" & vbNewLine & K & "4712" & vbNewLine & K & "4713" & vbNewLine, Statistik)
 
-        File.WriteAllLines(Datei, {"BESTNR;BEZ;PREIS", "4711;Schraube M4;0.12", "4712;Mutter M4;0.09", "4713;Scheibe M4;0.05"})
+        File.WriteAllLines(Datei, {"BESTNR;BEZ;PREIS", "4711;Schraube M4;0,12", "4712;Mutter M4;0,09", "4713;Scheibe M4;0,05"})
         Statistik = Importieren(f)
         Assert.Equal(0.09, CDbl(Satz("ArtikelLieferanten", "ArtNrAdrNr", "ArtNr=" & K & "4712", "AdrNr=70001").Fields("EK0.Preis").Value))
         Assert.Contains("geänderte Artikel: " & vbNewLine & "------------------" & vbNewLine & K & "4712" & vbNewLine & vbNewLine, Statistik)
@@ -135,10 +136,10 @@ Public Class ImportTests
 
     <Fact>
     Public Sub Sperren_sperrt_den_Artikel_der_in_der_Preisliste_fehlt()
-        Dim Datei = Lieferant_Einrichten("SPERREN", {"4711;Schraube M4;0.12", "4712;Mutter M4;0.08"})
+        Dim Datei = Lieferant_Einrichten("SPERREN", {"4711;Schraube M4;0,12", "4712;Mutter M4;0,08"})
         Dim f = Importformular()
         Importieren(f, f.chkPreisliste)
-        File.WriteAllLines(Datei, {"BESTNR;BEZ;PREIS", "4711;Schraube M4;0.12"})
+        File.WriteAllLines(Datei, {"BESTNR;BEZ;PREIS", "4711;Schraube M4;0,12"})
         Dim Statistik = Importieren(f, f.chkPreislisteSperren)
         Dim a = Artikel("4712")
         Assert.True(CBool(a.Fields("GspKz").Value))
@@ -188,7 +189,7 @@ Public Class ImportTests
 
     <Fact>
     Public Sub Ohne_ARTNR_Zuweisung_startet_kein_Import()
-        Lieferant_Einrichten("OHNEARTNR", {"4711;Schraube M4;0.12"})
+        Lieferant_Einrichten("OHNEARTNR", {"4711;Schraube M4;0,12"})
         Zuweisen({"ARTIKEL", "ARTNR", "", "FALSE"})
         Dim f = Importformular()
         Importieren(f, f.chkPreisliste)
@@ -198,7 +199,7 @@ Public Class ImportTests
 
     <Fact>
     Public Sub Ohne_Lizenz_startet_kein_Import()
-        Lieferant_Einrichten("LIZENZ", {"4711;Schraube M4;0.12"})
+        Lieferant_Einrichten("LIZENZ", {"4711;Schraube M4;0,12"})
         Lizenz = False
         Dim f = Importformular()
         Importieren(f, f.chkPreisliste)
@@ -223,7 +224,7 @@ Public Class ImportTests
         Server.Start()
         Threading.Tasks.Task.Run(Sub()
                                      Dim Kontext = Server.GetContext()
-                                     Dim Inhalt = Text.Encoding.UTF8.GetBytes("BESTNR;BEZ;PREIS" & vbLf & "4711;Schraube M4;0.12")
+                                     Dim Inhalt = Text.Encoding.UTF8.GetBytes("BESTNR;BEZ;PREIS" & vbLf & "4711;Schraube M4;0,12")
                                      Kontext.Response.OutputStream.Write(Inhalt, 0, Inhalt.Length)
                                      Kontext.Response.Close()
                                  End Sub)
@@ -233,14 +234,14 @@ Public Class ImportTests
         Importieren(f, f.chkDownload)
         Server.Stop()
         Assert.Contains("Alle Preislisten geladen.", Status(f))
-        Assert.EndsWith("4711;Schraube M4;0.12", File.ReadAllText(Ordner & "preise.csv"))
+        Assert.EndsWith("4711;Schraube M4;0,12", File.ReadAllText(Ordner & "preise.csv"))
         Assert.Equal("vorher" & vbLf & "nachher" & vbLf, File.ReadAllText(Ablauf))
     End Sub
 
     <Fact>
     Public Sub Abbruch_im_Download_uebergeht_die_weiteren_Schritte()
         Dim Quelle = Path.GetTempFileName
-        File.Copy(Lieferant_Einrichten("ABBRUCH", {"4711;Schraube M4;0.12"}), Quelle, True)
+        File.Copy(Lieferant_Einrichten("ABBRUCH", {"4711;Schraube M4;0,12"}), Quelle, True)
         Directory.CreateDirectory(CommonAppDataFolder & "\Preise\")
         Setzen("LOKALORDNERPREISE", CommonAppDataFolder & "\Preise\")
         Setzen("WEBDOWNLOADPREISLISTE", "preise.csv;" & Quelle)
@@ -278,7 +279,7 @@ Public Class ImportTests
 
     <Fact>
     Public Sub Unbeaufsichtigt_startet_der_Starttimer_den_Import_und_beendet_das_Programm()
-        Lieferant_Einrichten("UNBEAUFSICHTIGT", {"4711;Schraube M4;0.12"})
+        Lieferant_Einrichten("UNBEAUFSICHTIGT", {"4711;Schraube M4;0,12"})
         Programmstartparameter.Lieferant = AktuellerLieferantKuerzel
         Programmstartparameter.PreislisteImportieren = True
         Dim Splash = SellaTix.My.MyProject.Forms.FrmSplashScreen

@@ -85,7 +85,7 @@ Public Class LieferanteneinstellungenTests
         Server.Start()
         Server.BeginGetContext(Sub(a)
                                    Dim c = Server.EndGetContext(a)
-                                   Dim b = Text.Encoding.UTF8.GetBytes("Artikelnummer;Preis" & vbCrLf & "4711;0.12")
+                                   Dim b = Text.Encoding.UTF8.GetBytes("Artikelnummer;Preis" & vbCrLf & "4711;0,12")
                                    c.Response.OutputStream.Write(b, 0, b.Length)
                                    c.Response.Close()
                                End Sub, Nothing)
