@@ -176,9 +176,10 @@ Module mdlGlobaleFunktionen
             StartInfo.WindowStyle = ProcessWindowStyle.Normal
             Process.Start(StartInfo)
         Catch ex As Exception
-            Meldung = "Der Protokollordner konnte nicht geöffnet werden: " & vbCrLf & ex.Message
-            Protokoll.WriteEntry(Meldung, 999)
-            MessageBox.Show(Meldung)
+            ' Meldung stays as the caller set it: the callers show it right after.
+            Dim Fehlermeldung As String = "Der Protokollordner konnte nicht geöffnet werden: " & vbCrLf & ex.Message
+            Protokoll.WriteEntry(Fehlermeldung, 999)
+            MessageBox.Show(Fehlermeldung)
         End Try
     End Sub
 

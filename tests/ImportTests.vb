@@ -208,6 +208,16 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub Unlesbare_Preisliste_zeigt_den_Fehler_des_Imports_im_Fehlerfenster()
+        Lieferant_Einrichten("UNLESBAR", {"4711;Schraube M4;0,12"})
+        Setzen("LOKALDATEIFELDERTRENNER", ",") ' read with the wrong separator, the price list has no column BESTNR
+        Dim f = Importformular()
+        Importieren(f, f.chkPreisliste)
+        Assert.True(Gemeldet("Ein Fehler ist bei BGWPreislisteImport aufgetreten."))
+        Assert.Null(Artikel("4711"))
+    End Sub
+
+    <Fact>
     Public Sub Download_holt_die_Preisliste_von_127_0_0_1_mit_Skripten_davor_und_danach()
         Lieferant_Einrichten("DOWNLOAD", {})
         Dim Ordner = CommonAppDataFolder & "\Preise\"
