@@ -96,12 +96,12 @@ Public Class FrmEinstLiefDownload
         Me.Cursor = Cursors.WaitCursor
 
         'Prüfen is Backslash angefügt, bei Directory
-        If Microsoft.VisualBasic.Right(txtLokalordnerPreise.Text, 1) <> "\" Then txtLokalordnerPreise.Text += "\"
+        If Microsoft.VisualBasic.Right(txtLokalordnerPreise.Text, 1) <> Path.DirectorySeparatorChar Then txtLokalordnerPreise.Text += Path.DirectorySeparatorChar
 
         'Prüfen ob Zielverzeichnis WDO vorhanden:
         If Directory.Exists(txtLokalordnerPreise.Text) = False Then
-            ' The trailing backslash was already added to the text box, so the path shown here and
-            ' the value saved later both end with "\".
+            ' The trailing separator was already added to the text box, so the path shown here and
+            ' the value saved later both end with it.
             Me.Cursor = Cursors.Default
             MessageBox.Show("Der Zielordner: " & txtLokalordnerPreise.Text & " existiert nicht - bitte prüfen.")
             Exit Sub
@@ -142,7 +142,7 @@ Public Class FrmEinstLiefDownload
                 'Extra Sub:
                 Dim objClsStat As PreislisteDownloadStat
                 ' The download is skipped inside the IDE, but both scripts still run there. The
-                ' folder passed in always ends with "\".
+                ' folder passed in always ends with the system's separator.
                 objClsStat = PreislisteDownload(txtWebDownloadPreisliste.Text, txtLokalordnerPreise.Text)
                 'Mauszeiger zurücksetzen()
                 Me.Cursor = Cursors.Default

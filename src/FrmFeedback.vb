@@ -1,8 +1,8 @@
 Public Class FrmFeedback
 
     ''' <summary>
-    ''' Sends the message to FeedbackReceiver (set by the caller: recipient, server, port). Sender,
-    ''' sign-in and SSL come from the stored mail settings. The form stays open when sending fails.
+    ''' Sends the message to FeedbackReceiver (set by the caller: recipient, server, port, sender and
+    ''' sign-in). SSL comes from the stored mail settings. The form stays open when sending fails.
     ''' </summary>
     Private Sub CmdSenden_Click(sender As Object, e As EventArgs) Handles cmdSenden.Click
         Dim sRet As String
@@ -17,7 +17,7 @@ Public Class FrmFeedback
         EmailProtokollParameter_Zusammenstellen()
         If Port = 0 Then Port = SMTPProtokollParameter.SMTPPort
 
-        If String.IsNullOrEmpty(FeedbackReceiver.SMTPServer) Or String.IsNullOrEmpty(SMTPProtokollParameter.Mailfrom) Then
+        If String.IsNullOrEmpty(FeedbackReceiver.SMTPServer) Or String.IsNullOrEmpty(FeedbackReceiver.SMTPAbsender) Then
             Meldung = "Kein SMTP-Server oder kein Absender angegeben (Einstellungen - Programmeinstellungen - Mail)."
             Protokoll.WriteEntryProcedure(Meldung, 999)
             MessageBox.Show(Meldung, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -25,11 +25,11 @@ Public Class FrmFeedback
         End If
 
         Cursor = Cursors.WaitCursor
-        sRet = SendSMTPeMail(FeedbackReceiver.SMTPEmpfaenger, SMTPProtokollParameter.Mailfrom,
+        sRet = SendSMTPeMail(FeedbackReceiver.SMTPEmpfaenger, FeedbackReceiver.SMTPAbsender,
                              "Feedback SellaTix: " & txtBetreff.Text,
                              "Name: " & txtName.Text & vbCrLf & "Programmversion: " & GetProgrammversion(GITHUB:=False) & vbCrLf & vbCrLf & txtNachricht.Text,
                              FeedbackReceiver.SMTPServer, MailPriorityEnum.Normal, Nothing,
-                             SMTPProtokollParameter.AuthUser, SMTPProtokollParameter.AuthPassword, Port, "",
+                             FeedbackReceiver.SMTPAuthUser, FeedbackReceiver.SMTPAuthPassword, Port, "",
                              SMTPProtokollParameter.EnableSSL)
         Cursor = Cursors.Default
         Protokoll.WriteEntryProcedure(sRet, 999)

@@ -81,6 +81,7 @@ Public Class FrmHauptform
             wert = 300
         End If
         Me.Width = wert
+        Me.StartPosition = FormStartPosition.Manual ' else Mono centres the window after Load
         Me.Top = FBGetProgrammParameter("frmHauptform_top", FBProgramParameterType.INTEGER, "APPPARAMETER", Nothing)
         Me.Left = FBGetProgrammParameter("frmHauptform_left", FBProgramParameterType.INTEGER, "APPPARAMETER", Nothing)
 

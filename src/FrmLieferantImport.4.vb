@@ -537,8 +537,8 @@ komplett_fertig:
         Dim BGW As System.ComponentModel.BackgroundWorker = CType(sender, System.ComponentModel.BackgroundWorker)
 
         ' Preislistenordner
-        If Strings.Right(Li_PreisOrdner, 1) <> "\" Then
-            Li_PreisOrdner = Li_PreisOrdner & "\"
+        If Strings.Right(Li_PreisOrdner, 1) <> IO.Path.DirectorySeparatorChar Then
+            Li_PreisOrdner = Li_PreisOrdner & IO.Path.DirectorySeparatorChar
         End If
 
         ' A missing target folder ends the step before any batch file or download runs.

@@ -10,6 +10,7 @@ Public Class FrmEinstAllgSellaTix
     Private Sub FrmEinstShopObdeTix_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Pure_Formularfelder_Laden(Me, "APPPARAMETER", Nothing, Nothing)
+        AddHandler txtDBServerPort.KeyPress, AddressOf TxtDBServerPort_KeyPress
 
         ' The access mode lives in this edit box so the field load and save calls carry it;
         ' outside the IDE it is shrunk to zero size rather than removed.

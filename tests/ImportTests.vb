@@ -220,7 +220,7 @@ Public Class ImportTests
     <Fact>
     Public Sub Download_holt_die_Preisliste_von_127_0_0_1_mit_Skripten_davor_und_danach()
         Lieferant_Einrichten("DOWNLOAD", {})
-        Dim Ordner = CommonAppDataFolder & "\Preise\"
+        Dim Ordner = Path.Combine(CommonAppDataFolder, "Preise")
         Directory.CreateDirectory(Ordner)
         Dim Ablauf = Path.GetTempFileName
         Setzen("WEBDOWNLOADPREISLISTEBATCHVORHER", Skript("echo vorher >> " & Ablauf))
@@ -244,7 +244,7 @@ Public Class ImportTests
         Importieren(f, f.chkDownload)
         Server.Stop()
         Assert.Contains("Alle Preislisten geladen.", Status(f))
-        Assert.EndsWith("4711;Schraube M4;0,12", File.ReadAllText(Ordner & "preise.csv"))
+        Assert.EndsWith("4711;Schraube M4;0,12", File.ReadAllText(Path.Combine(Ordner, "preise.csv")))
         Assert.Equal("vorher" & vbLf & "nachher" & vbLf, File.ReadAllText(Ablauf))
     End Sub
 

@@ -72,9 +72,9 @@ Public Class LieferanteneinstellungenTests
     End Sub
 
     <Fact>
-    Public Sub Download_laedt_Preisliste_vom_HTTP_Server()
+    Public Sub Download_laedt_zwei_Preislisten_vom_HTTP_Server()
         Dim f = Einstellungen("LADEN")
-        Dim Ordner = CommonAppDataFolder & "\preise\" ' named with backslashes, as the program builds folder paths
+        Dim Ordner = Path.Combine(CommonAppDataFolder, "preise") ' a plain folder, typed without a trailing separator
         Directory.CreateDirectory(Ordner)
         Dim Frei As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         Frei.Start()
@@ -83,21 +83,26 @@ Public Class LieferanteneinstellungenTests
         Dim Server As New Net.HttpListener
         Server.Prefixes.Add("http://127.0.0.1:" & Port & "/")
         Server.Start()
-        Server.BeginGetContext(Sub(a)
-                                   Dim c = Server.EndGetContext(a)
-                                   Dim b = Text.Encoding.UTF8.GetBytes("Artikelnummer;Preis" & vbCrLf & "4711;0,12")
-                                   c.Response.OutputStream.Write(b, 0, b.Length)
-                                   c.Response.Close()
-                               End Sub, Nothing)
+        Threading.Tasks.Task.Run(Sub()
+                                     For i = 1 To 2
+                                         Dim c = Server.GetContext()
+                                         Dim b = Text.Encoding.UTF8.GetBytes("Artikelnummer;Preis" & vbCrLf & "4711;0,12" & c.Request.Url.AbsolutePath)
+                                         c.Response.OutputStream.Write(b, 0, b.Length)
+                                         c.Response.Close()
+                                     Next
+                                 End Sub)
         f.cmdDownload.PerformClick()
         Dim d = CType(Einstform, FrmEinstLiefDownload)
-        d.txtWebDownloadPreisliste.Text = "p.csv;http://127.0.0.1:" & Port & "/preise.csv"
+        d.txtWebDownloadPreisliste.Text = ""
+        Tippen(d.txtWebDownloadPreisliste, "p.csv;http://127.0.0.1:" & Port & "/preise.csv" & vbCr & "z.csv;http://127.0.0.1:" & Port & "/zubehoer.csv")
         d.txtLokalordnerPreise.Text = Ordner
+        Meldungen.Clear()
         Aufrufen(d, "CmdPreislisteDownload_Click", d.cmdPreislisteDownload, EventArgs.Empty)
         Server.Stop()
-        Assert.True(Gemeldet("1 Datei erfolgreich geladen."), String.Join(" | ", Meldungen))
-        Assert.StartsWith("Artikelnummer;Preis", File.ReadAllText(Ordner & "p.csv"))
-        Assert.Equal(Ordner, Parameter("LOKALORDNERPREISE"))
+        Assert.True(Gemeldet("2 Dateien erfolgreich geladen."), String.Join(" | ", Meldungen))
+        Assert.EndsWith("/preise.csv", File.ReadAllText(Path.Combine(Ordner, "p.csv")))
+        Assert.EndsWith("/zubehoer.csv", File.ReadAllText(Path.Combine(Ordner, "z.csv")))
+        Assert.Equal(Ordner & Path.DirectorySeparatorChar, Parameter("LOKALORDNERPREISE"))
         f.Close()
     End Sub
 

@@ -119,6 +119,28 @@ Public Class ProgrammeinstellungenTests
     End Sub
 
     <Fact>
+    Public Sub Feedback_wird_vom_gespeicherten_Absender_verschickt()
+        Datenbank_Bereit()
+        Dim Listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Listener.Start()
+        Dim Sitzung = Threading.Tasks.Task.Run(Function() Smtp_Sitzung(Listener))
+        For Each p In {"MAILSMTPSERVER=127.0.0.1", "MAILSMTPPORT=" & CType(Listener.LocalEndpoint, Net.IPEndPoint).Port, "MAILSMTPABSENDER=feedback@example.com", "MAILSMTPAUTHUSER="}
+            FBSetProgrammParameter(p.Split("="c)(0), FBProgramParameterType.STRING, p.Split("="c)(1))
+        Next
+        FBSetProgrammParameter("SMTPENABLESSL", FBProgramParameterType.BOOLEAN, False)
+        Dim Hauptform = SellaTix.My.MyProject.Forms.FrmHauptform
+        Aufrufen(Hauptform, "ToolStripMenuItem_AnregungenProblemeMelden_Click", Hauptform, EventArgs.Empty)
+        Dim Feedback = SellaTix.My.MyProject.Forms.FrmFeedback
+        Feedback.txtNachricht.Text = "Bitte prüfen"
+        Meldungen.Clear()
+        Aufrufen(Feedback, "CmdSenden_Click", Feedback, EventArgs.Empty)
+        Listener.Stop()
+        Assert.True(Gemeldet("Mail wurde verschickt."))
+        Assert.True(Sitzung.Wait(5000))
+        Assert.Contains("MAIL FROM:<feedback@example.com>", Sitzung.Result)
+    End Sub
+
+    <Fact>
     Public Sub Allgemeine_Einstellungen_werden_gespeichert_und_der_Hintergrund_gezeigt()
         Datenbank_Bereit()
         Dim Bild = Path.Combine(CommonAppDataFolder, "Hintergrund.bmp")
@@ -131,6 +153,9 @@ Public Class ProgrammeinstellungenTests
         Seite.txtBATCHANMELDENAME.Text = "Stapel"
         Seite.RadDBZugriffFBServer.PerformClick()
         Assert.True(Seite.txtDBServerIP.Enabled)
+        Seite.txtDBServerPort.Text = "3050"
+        Tippen(Seite.txtDBServerPort, "x")
+        Assert.Equal("3050", Seite.txtDBServerPort.Text)
         Seite.radDBZugriffEmbedded.PerformClick()
         Seite.chkMaxDebug.Checked = True
         Assert.Equal(10, Protokoll_Protokollierstufe)

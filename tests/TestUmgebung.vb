@@ -112,6 +112,14 @@ Public Module TestUmgebung
         End SyncLock
     End Function
 
+    ''' <summary>Types the text into the box key by key (WM_CHAR; vbCr is the Enter key), as the user does.</summary>
+    Public Sub Tippen(Feld As Control, Text As String)
+        Dim WndProc = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each Zeichen In Text
+            WndProc.Invoke(Feld, New Object() {Message.Create(Feld.Handle, &H102, New IntPtr(AscW(Zeichen)), IntPtr.Zero)})
+        Next
+    End Sub
+
     ''' <summary>Lets queued window messages run, for this many milliseconds.</summary>
     Public Sub Warten(Millisekunden As Integer)
         Dim Ende = Now.AddMilliseconds(Millisekunden)

@@ -158,6 +158,17 @@ Namespace PureComponents.EntrySet.Controls
             StilHilfe.Zeigen(Me, _Style)
         End Sub
 
+        ''' <summary>A multiline box gives its lines with CR+LF, as the Windows edit control does (Mono joins them with LF).</summary>
+        Public Overrides Property Text As String
+            Get
+                If Multiline Then Return MyBase.Text.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+            End Set
+        End Property
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
