@@ -129,4 +129,37 @@ Public Class StartTests
         Assert.Contains("SLAVEArtikelnummer --> MasterArtikelnummer", File.ReadAllText(Datei))
     End Sub
 
+    <Fact>
+    Public Sub Updatepruefung_zeigt_die_Version_des_Updateservers()
+        Datenbank_Bereit()
+        Dim Frei As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Frei.Start()
+        Dim Port = CType(Frei.LocalEndpoint, Net.IPEndPoint).Port
+        Frei.Stop()
+        Dim Server As New Threading.Thread(Sub() UpdateServer.Main({Port.ToString})) With {.IsBackground = True}
+        Server.Start()
+        Warten(500)
+        Dim Ergebnis = "", Aenderungen = ""
+        Dim Schliessen As New Timer With {.Interval = 200, .Enabled = True}
+        AddHandler Schliessen.Tick, Sub()
+                                        For Each Fenster In Application.OpenForms.OfType(Of FrmCheckforUpdates).ToList
+                                            Ergebnis = Fenster.lblErgebnis.Text
+                                            Aenderungen = Fenster.txtAenderungen.Text
+                                            Fenster.Close()
+                                        Next
+                                    End Sub
+        Dim Vorher = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & Port) ' as http_proxy does for the program
+        Try
+            Dim Hauptform = SellaTix.My.MyProject.Forms.FrmHauptform
+            Aufrufen(Hauptform, "ToolStripMenuItemAufNeueProgrammversionpruefen_Click", Hauptform, EventArgs.Empty)
+        Finally
+            Net.WebRequest.DefaultWebProxy = Vorher
+            Schliessen.Stop()
+        End Try
+        Dim Version = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SellaTixVersion.txt")).Trim
+        Assert.Equal("Eine neue Programmversion ist verfügbar: " & Version & " (installiert: 3613).", Ergebnis)
+        Assert.StartsWith("Version " & Version, Aenderungen)
+    End Sub
+
 End Class
