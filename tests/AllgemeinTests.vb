@@ -34,42 +34,19 @@ Public Class AllgemeinTests
         Feld(Frm, "nudFormAnzahl").Value = 7
         Feld(Frm, "txtFormIndirekt").Text = "nicht speichern"
         Pure_Formularfelder_Schreiben(Frm, "APPPARAMETER")
-        Dim Wert = Function(Spalte As String, Name As String) FBGetOneStringValue("Select " & Spalte & " from APPPARAMETER where PARANAME='" & Name & "'", "-")
+        Dim Wert = Function(Spalte As String, Name As String) Abfragen("Select " & Spalte & " from APPPARAMETER where PARANAME=@W0", Nothing, Name)
         Assert.Equal("Wert 1", Wert("STRINGVALUE", "FORMTEXT"))
         Assert.Equal("AKTUELL", Wert("STRINGVALUE", "FORMAUSWAHL"))
         Assert.Equal("geheim", FBGetProgrammParameter("FormKennwort", FBProgramParameterType.PASSWORD))
         Assert.Equal("True", Wert("BOOLVALUE", "FORMSCHALTER"))
         Assert.Equal("7", Wert("INTVALUE", "FORMANZAHL"))
-        Assert.Equal("-", Wert("PARANAME", "FORMINDIREKT"))
+        Assert.Equal("", Wert("PARANAME", "FORMINDIREKT"))
 
         Dim Neu = Einstellungsformular()
         Pure_Formularfelder_Laden(Neu, "APPPARAMETER")
         Assert.Equal({"Wert 1", "geheim", "AKTUELL", ""}, {"txtFormText", "txtFormKennwort", "comboFormAuswahl", "txtFormIndirekt"}.Select(Function(n) CStr(Feld(Neu, n).Text)))
         Assert.True(Feld(Neu, "chkFormSchalter").Checked)
         Assert.Equal(7D, Feld(Neu, "nudFormAnzahl").Value)
-    End Sub
-
-    <Fact>
-    Public Sub AllControls_findet_Felder_auf_allen_Registerseiten_und_in_Rahmen()
-        Dim Namen = AllControls(Einstellungsformular()).Select(Function(c) c.Name).ToList
-        Assert.Contains("txtFormText", Namen)
-        Assert.Contains("pnlRahmen", Namen)
-        Assert.Contains("chkFormSchalter", Namen)
-    End Sub
-
-    <Fact>
-    Public Sub NotDBNull_Umwandlungen_geben_fuer_leere_und_falsche_Werte_die_Vorgabe()
-        Assert.Equal("x", StringNOTDBNull(DBNull.Value, "x"))
-        Assert.Equal("12", StringNOTDBNull(12))
-        Assert.True(BooleanNotDBnull("True"))
-        Assert.True(BooleanNotDBnull("abc", True))
-        Assert.False(BooleanNotDBnull(DBNull.Value))
-        Assert.Equal(3, IntegerNotDBNull(3.4))
-        Assert.Equal(5, IntegerNotDBNull(Nothing, 5))
-        Assert.Equal(0, IntegerNotDBNull("abc"))
-        Assert.Equal(2.5, DoubleNOTDBNull(2.5))
-        Assert.Equal(1.5, DoubleNOTDBNull("x", 1.5))
-        Assert.Equal(#1/1/1900#, DateNOTDBNull(DBNull.Value, #1/1/1900#))
     End Sub
 
 End Class

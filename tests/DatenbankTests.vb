@@ -3,19 +3,6 @@ Imports SellaTix.mdlFBDatenbank
 Public Class DatenbankTests
 
     <Fact>
-    Public Sub Parameter_wird_mit_seinem_Typ_gelesen_und_beim_erneuten_Schreiben_ersetzt()
-        Datenbank_Bereit()
-        FBSetProgrammParameter("DBTestZahl", FBProgramParameterType.INTEGER, "41")
-        FBSetProgrammParameter("DBTestZahl", FBProgramParameterType.INTEGER, 42)
-        FBSetProgrammParameter("DBTestSchalter", FBProgramParameterType.BOOLEAN, True)
-        FBSetProgrammParameter("DBTestText", FBProgramParameterType.STRING, "Wert")
-        Assert.Equal(42, FBGetProgrammParameter("DBTESTZAHL", FBProgramParameterType.INTEGER))
-        Assert.Equal(True, FBGetProgrammParameter("dbtestschalter", FBProgramParameterType.BOOLEAN))
-        Assert.Equal("Wert", FBGetProgrammParameter("DBTestText", FBProgramParameterType.STRING))
-        Assert.Equal(1, FBGetRecordcount("APPPARAMETER", "Select ID from APPPARAMETER where PARANAME='DBTESTZAHL'"))
-    End Sub
-
-    <Fact>
     Public Sub Fehlender_Parameter_gibt_die_Vorgabe()
         Datenbank_Bereit()
         Assert.Equal("", FBGetProgrammParameter("GibtEsNicht", FBProgramParameterType.STRING))

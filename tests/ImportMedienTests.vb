@@ -18,8 +18,8 @@ Public Class ImportMedienTests
         If ID = 0 Then ID = Lieferant_Anlegen("MEDIEN")
         Assert.True(mdlSellaTix.FBLieferantTabelleOeffnen(ID))
         If Kuerzel Is Nothing Then
-            Kuerzel = FBGetOneStringValue("Select Kuerzel from Lieferanten where ID=" & ID, "", Nothing).Trim
-            FBExecuteSQLNonQuery("Insert into Feldzuweisungen (Feldname, Zieltabelle, Feldzuweisung, Feldtyp, Unterschied, Inaktiv) values ('ARTNR', 'ARTIKEL', 'BESTNR', 'STRING', 'TRUE', 'FALSE')", FB_CON_LieferantTabelle)
+            Kuerzel = Abfragen("Select Kuerzel from Lieferanten where ID=@W0", Nothing, ID).Trim
+            Abfragen("Insert into Feldzuweisungen (Feldname, Zieltabelle, Feldzuweisung, Feldtyp, Unterschied, Inaktiv) values (@W0, @W1, @W2, @W3, @W4, @W5)", FB_CON_LieferantTabelle, "ARTNR", "ARTIKEL", "BESTNR", "STRING", "TRUE", "FALSE")
             For Each Nr In {"4711", "4712"}
                 BPArtikel.Append()
                 BPARTIKEL_ARTNR.AsString = Kuerzel & "-" & Nr

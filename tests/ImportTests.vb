@@ -17,7 +17,7 @@ Public Class ImportTests
         Dim Datei = CommonAppDataFolder & "\" & Name & ".csv"
         File.WriteAllLines(Datei, {"BESTNR;BEZ;PREIS"}.Concat(Zeilen))
         AktuellerLieferantID = ID
-        AktuellerLieferantKuerzel = FBGetOneStringValue("Select Kuerzel from Lieferanten where ID=" & ID, "")
+        AktuellerLieferantKuerzel = Abfragen("Select Kuerzel from Lieferanten where ID=@W0", Nothing, ID)
         Assert.True(FBLieferantTabelleOeffnen(ID))
         If GetFXFormel_Wunsch("BEZ1", "ARTIKEL") = "" Then Feldzuweisungsliste_BP_aktualisieren(New List(Of String) From {"ARTIKEL", "ARTIKELLIEFERANTEN"})
         For Each z In {"ARTIKEL|ARTNR|BESTNR|FALSE", "ARTIKEL|BEZ1|BEZ|TRUE", "ARTIKEL|SUCHBEG|""WT-"" + BESTNR|FALSE", "ARTIKELLIEFERANTEN|EK0.PREIS|PREIS|TRUE"}

@@ -8,7 +8,7 @@ Public Class LieferanteneinstellungenTests
     Private Function Einstellungen(Name As String) As FrmEinstLieferanten
         Angemeldet()
         Dim ID = Lieferant_Anlegen(Name)
-        Dim Kuerzel = FBGetOneStringValue("Select Kuerzel from Lieferanten where ID=" & ID, "")
+        Dim Kuerzel = Abfragen("Select Kuerzel from Lieferanten where ID=@W0", Nothing, ID)
         Aufrufen(SellaTix.My.MyProject.Forms.FrmHauptform, "LieferantEinstellungen_Click", New ToolStripMenuItem With {.Name = ID & "," & Kuerzel}, EventArgs.Empty)
         Return CType(AnzeigeFormular, FrmEinstLieferanten)
     End Function
@@ -110,7 +110,7 @@ Public Class LieferanteneinstellungenTests
     Public Sub Feldliste_aktualisieren_Vorschau_und_Formel()
         Dim f = Einstellungen("FELDER")
         Dim s = Feldliste(f)
-        Assert.Equal(1, FBGetIntegerVALUE("Select count(*) from Feldzuweisungen where Feldname='BEZ1' and Zieltabelle='ARTIKEL' and invisible=0", FB_CON_LieferantTabelle))
+        Assert.Equal("1", Abfragen("Select count(*) from Feldzuweisungen where Feldname=@W0 and Zieltabelle=@W1 and invisible=@W2", FB_CON_LieferantTabelle, "BEZ1", "ARTIKEL", 0))
         Assert.True(s.DGVFelder.Rows.Count > 40)
         ' Mandatory fields are marked when the supplier settings open.
         f.Close()
@@ -120,8 +120,10 @@ Public Class LieferanteneinstellungenTests
         Vorschau_oeffnen(s)
         Assert.Equal(2, FBDataset.Tables("LIEFERANT").Rows.Count)
         Zeile_waehlen(s, "BEZ1")
-        s.txtFeldzuweisung.Text = """WT-"" + Artikelnummer"
-        Assert.Equal("WT-4711", s.lblVorschau.Text)
+        s.txtFeldzuweisung.Text = """WT-"" + Artikelnummer + Left$(Bezeichnung, 3)"
+        Assert.Equal("WT-4711Grö", s.lblVorschau.Text)
+        ' The formula's fields are stored without its functions and texts.
+        Assert.Equal("Artikelnummer;Bezeichnung", Abfragen("Select UsedIdentifiers from Feldzuweisungen where Feldname=@W0 and Zieltabelle=@W1", FB_CON_LieferantTabelle, "BEZ1", "ARTIKEL"))
         ' Price-list columns are variables under their own names, without a table prefix.
         s.txtFeldzuweisung.Text = "LIEFERANT.Artikelnummer"
         Assert.StartsWith("FEHLER:", s.lblVorschau.Text)
@@ -132,7 +134,7 @@ Public Class LieferanteneinstellungenTests
         Assert.Contains("FELD ZU LANG", s.lblVorschau.Text)
         s.txtFeldzuweisung.Text = "Artikelnummer"
         f.cmdWartung.PerformClick()
-        Assert.Equal("Artikelnummer", FBGetOneStringValue("Select Feldzuweisung from Feldzuweisungen where Feldname='ARTNR' and Zieltabelle='ARTIKELLIEFERANTEN'", "", FB_CON_LieferantTabelle))
+        Assert.Equal("Artikelnummer", Abfragen("Select Feldzuweisung from Feldzuweisungen where Feldname=@W0 and Zieltabelle=@W1", FB_CON_LieferantTabelle, "ARTNR", "ARTIKELLIEFERANTEN"))
         Assert.Equal("UTF8", Parameter("LOKALDATEIFELDERCODE"))
         f.Close()
     End Sub
@@ -155,7 +157,7 @@ Public Class LieferanteneinstellungenTests
         Antwort = DialogResult.Yes
         s.cmdinaktivsetzen.PerformClick()
         Antwort = DialogResult.OK
-        Dim Inaktiv = Function(Feld As String) FBGetOneStringValue("Select Inaktiv from Feldzuweisungen where Feldname='" & Feld & "' and Zieltabelle='ARTIKEL'", "", FB_CON_LieferantTabelle)
+        Dim Inaktiv = Function(Feld As String) Abfragen("Select Inaktiv from Feldzuweisungen where Feldname=@W0 and Zieltabelle=@W1", FB_CON_LieferantTabelle, Feld, "ARTIKEL")
         Assert.Equal("True", Inaktiv("BEZ1"))
         Assert.Equal("False", Inaktiv("ARTIKELART"))
         f.Close()

@@ -179,9 +179,9 @@ Public Class ProgrammeinstellungenTests
     Public Sub Neuer_Lieferant_bekommt_Zeile_Datenbank_und_Menueeintrag()
         Dim ID = Lieferant_Anlegen("QUITTE")
         Dim ID2 = Lieferant_Anlegen("QUARK")
-        Assert.Equal("QU", FBGetOneStringValue("Select Kuerzel from Lieferanten where ID=" & ID, ""))
-        Assert.Equal("QU0", FBGetOneStringValue("Select Kuerzel from Lieferanten where ID=" & ID2, ""))
-        Dim Pfad = FBGetOneStringValue("Select Datenbankpfad from Lieferanten where ID=" & ID, "")
+        Assert.Equal("QU", Abfragen("Select Kuerzel from Lieferanten where ID=@W0", Nothing, ID))
+        Assert.Equal("QU0", Abfragen("Select Kuerzel from Lieferanten where ID=@W0", Nothing, ID2))
+        Dim Pfad = Abfragen("Select Datenbankpfad from Lieferanten where ID=@W0", Nothing, ID)
         Assert.Equal(CommonAppDataFolder & "\DATENBANK\QUITTE.FDB", Pfad)
         Assert.True(File.Exists(Pfad))
         Dim Hauptform = SellaTix.My.MyProject.Forms.FrmHauptform
@@ -203,7 +203,7 @@ Public Class ProgrammeinstellungenTests
         Assert.True(Gemeldet("Das Kürzel: QU ist bereits vergeben"))
         Seite.chkKeinKuerzel.Checked = True
         Aufrufen(Seite, "CmdSpeichern_Click", Seite, EventArgs.Empty)
-        Assert.Equal(1L, FBGetLongVALUE("Select count(*) from Lieferanten where KEINKUERZEL and Kuerzel='LO' and ID=" & ID))
+        Assert.Equal("1", Abfragen("Select count(*) from Lieferanten where KEINKUERZEL and Kuerzel=@W0 and ID=@W1", Nothing, "LO", ID))
         Aufrufen(Seite, "CmdDBTest_Click", Seite, EventArgs.Empty)
         Assert.Equal("Die Datenbank konnte problemlos geöffnet werden.", Seite.lblDBTest.Text)
         Meldungen.Clear()
@@ -212,7 +212,7 @@ Public Class ProgrammeinstellungenTests
         Antwort = DialogResult.OK
         Seite.Close()
         Assert.True(Gemeldet("Der Lieferant wurde entfernt"))
-        Assert.Equal(0L, FBGetLongVALUE("Select count(*) from Lieferanten where ID=" & ID))
+        Assert.Equal("0", Abfragen("Select count(*) from Lieferanten where ID=@W0", Nothing, ID))
         Assert.True(File.Exists(CommonAppDataFolder & "\DATENBANK\LOESCHMICH.FDB"))
     End Sub
 
@@ -221,21 +221,21 @@ Public Class ProgrammeinstellungenTests
         Dim ID = Lieferant_Anlegen("ALTFORMAT")
         Assert.True(mdlSellaTix.FBLieferantTabelleOeffnen(ID))
         FBExecuteSQLNonQuery("Create table LTABELLENFELDER (ID integer, BPFELDNAME varchar(100), BPTABELLENNAME varchar(100), IMPORTFELD varchar(255), PFLICHT integer, IMPORTFELDNOUPDATE varchar(5), BPFELDTYP varchar(20))", FB_CON_LieferantTabelle)
-        FBExecuteSQLNonQuery("Insert into LTABELLENFELDER values (1, 'BEZ1', 'ARTIKEL', 'NAME', 1, 'true', 'STRING')", FB_CON_LieferantTabelle)
+        Abfragen("Insert into LTABELLENFELDER values (@W0, @W1, @W2, @W3, @W4, @W5, @W6)", FB_CON_LieferantTabelle, 1, "BEZ1", "ARTIKEL", "NAME", 1, "true", "STRING")
         FB_CON_LieferantTabelle.Close()
         Dim Seite = Lieferantenseite(ID)
         Aufrufen(Seite, "CmdConvertUL2UL3_Click", Seite, EventArgs.Empty)
         Seite.Close()
         Assert.True(mdlSellaTix.FBLieferantTabelleOeffnen(ID))
         Assert.False(FBExistsTable("LTABELLENFELDER", FB_CON_LieferantTabelle))
-        Assert.Equal("NAME|True", FBGetOneStringValue("Select Feldzuweisung || '|' || Pflicht from Feldzuweisungen where Feldname='BEZ1' and Zieltabelle='ARTIKEL'", "", FB_CON_LieferantTabelle))
+        Assert.Equal("NAME|True", Abfragen("Select Feldzuweisung || '|' || Pflicht from Feldzuweisungen where Feldname=@W0 and Zieltabelle=@W1", FB_CON_LieferantTabelle, "BEZ1", "ARTIKEL"))
     End Sub
 
     <Fact>
     Public Sub Wartung_loescht_genau_die_lange_gesperrten_Artikel()
         Angemeldet()
         Dim ID = Lieferant_Anlegen("WARTUNG")
-        Dim K = FBGetOneStringValue("Select Kuerzel from Lieferanten where ID=" & ID, "").Trim
+        Dim K = Abfragen("Select Kuerzel from Lieferanten where ID=@W0", Nothing, ID).Trim
         Dim Artikel = mdlBPNext.BPapp.DataSetInfos("Artikel").CreateDataSet()
         Dim Daten = {(K & "-1", True, 200, ""), (K & "-1A", True, 101, ""), (K & "-2", True, 99, ""), (K & "-3", False, 200, ""),
                      (K & "-4", True, 200, "Stücklistenartikel zu 1"), ("ZZ-5", True, 200, "")}

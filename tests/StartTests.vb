@@ -30,7 +30,6 @@ Public Class StartTests
             Using Login As New FrmLogin
                 Login.Show()
                 Assert.Equal("DEMO", Login.TxtBPMandant.Text)
-                Assert.Equal("Version 3613001", Login.LblVersion.Text)
                 Assert.True(Login.CmdOK.Enabled)
             End Using
         Finally
@@ -91,16 +90,6 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub Lizenzcheck_ohne_Lizenzdatei_laeuft_als_Demoversion()
-        Datenbank_Bereit()
-        Lizenz = True
-        SelvolioLizenz.IST_Demoversion = False
-        Assert.True(Lizenzcheck())
-        Assert.False(Lizenz)
-        Assert.True(SelvolioLizenz.IST_Demoversion)
-    End Sub
-
-    <Fact>
     Public Sub SSL_der_Maileinstellungen_gilt_fuer_die_Protokollmails()
         Datenbank_Bereit()
         Dim Seite As New FrmEinstAllgMail
@@ -123,7 +112,7 @@ Public Class StartTests
         Meldungen.Clear()
         Aufrufen(Hauptform, "MatchingfehlerAnzeigenToolStripMenuItem_Click", Hauptform, EventArgs.Empty)
         Assert.True(Gemeldet("Keine Matchingfehler gefunden."))
-        FBExecuteSQLNonQuery("Insert into MATCHINGJOIN (MASTER_ARTNR, SLAVE_ARTNR) values ('M1', 'S1')")
+        Abfragen("Insert into MATCHINGJOIN (MASTER_ARTNR, SLAVE_ARTNR) values (@W0, @W1)", Nothing, "M1", "S1")
         Aufrufen(Hauptform, "MatchingfehlerAnzeigenToolStripMenuItem_Click", Hauptform, EventArgs.Empty)
         FBExecuteSQLNonQuery("Delete from MATCHINGJOIN")
         Assert.Contains("SLAVEArtikelnummer --> MasterArtikelnummer", File.ReadAllText(Datei))

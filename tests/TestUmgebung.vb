@@ -93,16 +93,29 @@ Public Module TestUmgebung
     ''' </summary>
     Public Function Lieferant_Anlegen(Name As String) As Integer
         Datenbank_Bereit()
-        Dim ID = FBGetLongVALUE("Select ID from Lieferanten where Lieferantname='" & Name & "';", Nothing)
+        Dim ID = Val(Abfragen("Select ID from Lieferanten where Lieferantname=@W0", Nothing, Name))
         If ID = 0 Then
             Dim Seite As New FrmEinstAllgLief
             Seite.Show()
             Eingabe = Name
             Aufrufen(Seite, "CmdNeu_Click", Seite, EventArgs.Empty)
             Seite.Close()
-            ID = FBGetLongVALUE("Select ID from Lieferanten where Lieferantname='" & Name & "';", Nothing)
+            ID = Val(Abfragen("Select ID from Lieferanten where Lieferantname=@W0", Nothing, Name))
         End If
         Return CInt(ID)
+    End Function
+
+    ''' <summary>
+    ''' Runs the SQL with its values as parameters @W0, @W1 ... on the connection (Nothing: the main
+    ''' database) and returns the first value of the first row as text ("" when there is none).
+    ''' </summary>
+    Public Function Abfragen(SQL As String, Con As FirebirdSql.Data.FirebirdClient.FbConnection, ParamArray Werte As Object()) As String
+        Using Cmd As New FirebirdSql.Data.FirebirdClient.FbCommand(SQL, If(Con, FB_Tabellen))
+            For i = 0 To Werte.Length - 1
+                Cmd.Parameters.AddWithValue("@W" & i, Werte(i))
+            Next
+            Return Convert.ToString(Cmd.ExecuteScalar())
+        End Using
     End Function
 
     ''' <summary>True when a message box with this text part was shown since the list was cleared.</summary>
