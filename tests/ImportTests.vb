@@ -225,10 +225,7 @@ Public Class ImportTests
         Dim Ablauf = Path.GetTempFileName
         Setzen("WEBDOWNLOADPREISLISTEBATCHVORHER", Skript("echo vorher >> " & Ablauf))
         Setzen("WEBDOWNLOADPREISLISTEBATCH", Skript("echo nachher >> " & Ablauf))
-        Dim Port = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Port.Start()
-        Dim Adresse = "http://127.0.0.1:" & CType(Port.LocalEndpoint, Net.IPEndPoint).Port & "/"
-        Port.Stop()
+        Dim Adresse = "http://127.0.0.1:" & Freier_Port() & "/"
         Dim Server As New Net.HttpListener
         Server.Prefixes.Add(Adresse)
         Server.Start()

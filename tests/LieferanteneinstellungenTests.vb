@@ -76,10 +76,7 @@ Public Class LieferanteneinstellungenTests
         Dim f = Einstellungen("LADEN")
         Dim Ordner = Path.Combine(CommonAppDataFolder, "preise") ' a plain folder, typed without a trailing separator
         Directory.CreateDirectory(Ordner)
-        Dim Frei As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Frei.Start()
-        Dim Port = CType(Frei.LocalEndpoint, Net.IPEndPoint).Port
-        Frei.Stop()
+        Dim Port = Freier_Port()
         Dim Server As New Net.HttpListener
         Server.Prefixes.Add("http://127.0.0.1:" & Port & "/")
         Server.Start()

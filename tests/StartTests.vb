@@ -121,10 +121,7 @@ Public Class StartTests
     <Fact>
     Public Sub Updatepruefung_zeigt_die_Version_des_Updateservers()
         Datenbank_Bereit()
-        Dim Frei As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Frei.Start()
-        Dim Port = CType(Frei.LocalEndpoint, Net.IPEndPoint).Port
-        Frei.Stop()
+        Dim Port = Freier_Port()
         Dim Server As New Threading.Thread(Sub() UpdateServer.Main({Port.ToString})) With {.IsBackground = True}
         Server.Start()
         Warten(500)

@@ -133,6 +133,14 @@ Public Module TestUmgebung
         Next
     End Sub
 
+    ''' <summary>A port on 127.0.0.1 that is free now, for a test's own server.</summary>
+    Public Function Freier_Port() As Integer
+        Dim Frei As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Frei.Start()
+        Freier_Port = CType(Frei.LocalEndpoint, Net.IPEndPoint).Port
+        Frei.Stop()
+    End Function
+
     ''' <summary>Lets queued window messages run, for this many milliseconds.</summary>
     Public Sub Warten(Millisekunden As Integer)
         Dim Ende = Now.AddMilliseconds(Millisekunden)
