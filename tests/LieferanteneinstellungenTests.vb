@@ -108,6 +108,8 @@ Public Class LieferanteneinstellungenTests
         Dim f = Einstellungen("FELDER")
         Dim s = Feldliste(f)
         Assert.Equal("1", Abfragen("Select count(*) from Feldzuweisungen where Feldname=@W0 and Zieltabelle=@W1 and invisible=@W2", FB_CON_LieferantTabelle, "BEZ1", "ARTIKEL", 0))
+        ' The ERP's description keeps its umlaut in the supplier's database (needs the C library's German locale).
+        Assert.Equal("GEÄNDERT VON", Abfragen("Select Feldbeschreibung from Feldzuweisungen where Feldname=@W0 and Zieltabelle=@W1", FB_CON_LieferantTabelle, "AENDBZR", "ARTIKEL"))
         Assert.True(s.DGVFelder.Rows.Count > 40)
         ' Mandatory fields are marked when the supplier settings open.
         f.Close()
