@@ -321,10 +321,15 @@ Partial Public Class FrmEinstAllgCleanup
                 'Fortschrittsanzeige
                 Fortschrittszaehler += 1
                 BGWProgress.Art = BGWProgressArt.FORTSCHRITTSANZEIGE
-                BGWProgress.Rekordanzahl = Rekordanzahl
+                BGWProgress.Rekordanzahl = ListeIDderDokumenteOhneMaster.Count
                 BGWProgress.Counter = Fortschrittszaehler
                 BGWProgress.Meldung = "Löschen: "
                 worker.ReportProgress(0, BGWProgress)
+
+                If worker.CancellationPending = True Or Abbruch_Angefordert_Counter > 0 Then
+                    e.Cancel = True
+                    GoTo Abbruch
+                End If
 
             Next
 
@@ -520,10 +525,10 @@ Abbruch:
         Dim DateienImOrdner As New HashSet(Of String)
         DateienImOrdner.Clear()
         Dim ZuLoeschenderOrdner As String
-        ' The paths are lower-cased so the lookup against the lower-cased link names ignores case.
+        ' The paths keep their case and are lower-cased only for the lookup against the lower-cased link names.
         ' Only files directly in ScanOrdner are listed, and never the contents of zu_löschen.
         For Each Datei As String In System.IO.Directory.GetFiles(ScanOrdner)
-            DateienImOrdner.Add(Datei.ToLower)  'einheitliche Klreinschreibung
+            DateienImOrdner.Add(Datei)
         Next
 
         ' Any argument other than "DOKUMENT" runs the image mode, which reads only the article and
@@ -650,7 +655,7 @@ Abbruch:
             ' exactly. A record that points to the same file through a drive letter or another
             ' share name does not match, so the file is moved. This is why the folder must be
             ' given in UNC form.
-            If BilderDokumente.Contains(NeuerName) = False Then
+            If BilderDokumente.Contains(NeuerName.ToLower) = False Then
                 ' The target is the zu_löschen subfolder next to the file. GetFiles does not
                 ' recurse, so that is always the ScanOrdner/zu_löschen folder created before the
                 ' run. An existing file of the same name there makes the move fail, and the
