@@ -219,13 +219,20 @@ Public Class FrmEinstAllgLief
         fbcommand.Parameters.AddWithValue("@Kuerzel", txtLiefKuerzel.Text)
         fbcommand.Parameters.AddWithValue("@Datenbankalias", txtDBAlias.Text)
         fbcommand.Parameters.AddWithValue("@KeinKuerzel", chkKeinKuerzel.Checked)
-        ' A failed insert is written only to the log. The copied file stays in place, and the
-        ' success message below is still shown.
+        ' A failed insert is logged and shown, the copied file is removed again and creation
+        ' stops.
         FBEQWP = FBExecuteQueryWithParameter(fbcommand)
+        fbcommand.Dispose()
         If FBEQWP.Result = False Then
             Protokoll.WriteEntryProcedure(FBEQWP.Message, 999)
+            Try
+                System.IO.File.Delete(sNewDatabaseFile)
+            Catch ex As Exception
+            End Try
+            Meldung = "Der Lieferant konnte nicht angelegt werden: " & vbNewLine & FBEQWP.Message
+            MessageBox.Show(Meldung, "FEHLER", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End If
-        fbcommand.Dispose()
 
         DGVFuellen()
         FelderAnzeigen(True)
@@ -269,6 +276,10 @@ Public Class FrmEinstAllgLief
         Cursor.Current = Cursors.WaitCursor
         ' The open call gets only the ID, so the current box values are written to the row first.
         Ds_speichern()
+        If Not bDsGespeichert Then
+            Cursor.Current = Cursors.Default
+            Exit Sub
+        End If
         sDBArt = CStr(FBGetProgrammParameter("DBZUGRIFFSART", FBProgramParameterType.STRING, "APPPARAMETER", Nothing)).ToUpper()
         ' CInt throws when the ID box is empty.
         If FBLieferantTabelleOeffnen(CInt(txtID.Text)) = False Then
@@ -300,6 +311,7 @@ Public Class FrmEinstAllgLief
         MessageBox.Show(Meldung, "Datenbankverbindung...", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
     Private aktuelles_Liefkuerzel As String = ""
+    Private bDsGespeichert As Boolean = True
 
     ''' <summary>
     ''' Remembers the code on entry so that an empty or duplicate entry can be put back.
@@ -333,14 +345,15 @@ Public Class FrmEinstAllgLief
     End Sub
 
     ''' <summary>
-    ''' Does nothing while no ID is loaded. The code is saved trimmed, and the query result is not
-    ''' checked.
+    ''' Does nothing while no ID is loaded. The code is saved trimmed; a failed update is reported
+    ''' and leaves bDsGespeichert False.
     ''' </summary>
     Sub Ds_speichern()
 
         Dim fbcommand As FbCommand
         Dim sSQL As String
 
+        bDsGespeichert = True
         If Not StringNOTDBNull(txtID.Text, "") = "" Then
 
             sSQL = "Update Lieferanten SET " & _
@@ -359,8 +372,13 @@ Public Class FrmEinstAllgLief
             fbcommand.Parameters.AddWithValue("@KeinKuerzel", chkKeinKuerzel.Checked)
 
 
-            FBExecuteQueryWithParameter(fbcommand)
+            FBEQWP = FBExecuteQueryWithParameter(fbcommand)
             fbcommand.Dispose()
+            If FBEQWP.Result = False Then
+                bDsGespeichert = False
+                Protokoll.WriteEntryProcedure(FBEQWP.Message, 999)
+                MessageBox.Show(FBEQWP.Message, "FEHLER", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
 
 
         End If
@@ -453,6 +471,7 @@ Public Class FrmEinstAllgLief
 
         If Not txtID.Text = "" Then
             Ds_speichern()
+            If Not bDsGespeichert Then Exit Sub
 
             ' Only the matching grid row's name and code cells are updated, so no reload is
             ' needed. The loop stops at the first match.
@@ -552,6 +571,7 @@ Public Class FrmEinstAllgLief
 
         ' The button is disabled for the whole run and re-enabled on every exit path below. This
         ' stops a second conversion from starting through the DoEvents loop.
+        If txtID.Text = "" Then Exit Sub
         cmdConvertUL2UL3.Enabled = False
 
 
@@ -698,14 +718,16 @@ Public Class FrmEinstAllgLief
 
             ' The worker reads from FBDataset and writes through FB_CON_LieferantTabelle, both
             ' shared with this form.
+            DGVLieferanten.Enabled = False
             BGWLTabellenfelderSwitch.RunWorkerAsync()
 
             ' This handler waits for the worker but keeps pumping messages so the progress bar
-            ' repaints. Other controls stay clickable during the wait; only this button is
-            ' disabled.
+            ' repaints. Other controls stay clickable during the wait; only this button and the
+            ' supplier grid are disabled.
             While BGWLTabellenfelderSwitch.IsBusy
                 Application.DoEvents()
             End While
+            DGVLieferanten.Enabled = True
             pbarFortschritt.Visible = False
             ' Each row moved by the worker is deleted from LTabellenfelder, so a count of 0 means
             ' every old mapping was carried over. Rows whose field and target already existed stay
@@ -750,6 +772,7 @@ Public Class FrmEinstAllgLief
         Dim BGW As System.ComponentModel.BackgroundWorker = CType(sender, System.ComponentModel.BackgroundWorker)
         Dim drOrg As DataRow
         Dim sSQL As String
+        Dim sSQLPruef As String = ""
 
         ' The first report, sent with 0, makes the bar visible before the table is loaded.
         bgwProtokoll.Art = BGWProgressArt.FORTSCHRITTSANZEIGE
@@ -774,6 +797,7 @@ Public Class FrmEinstAllgLief
             ' A mapping that already exists for the same field name and target table is skipped.
             ' Its source row is not deleted, which keeps LTabellenfelder from being dropped
             ' afterwards.
+            sSQLPruef = sSQL
             If FBGetIDVALUE(sSQL, FB_CON_LieferantTabelle) = 0 Then
                 ' Keinen Datensatz mit diesen Feldern gefunden - Insert Datensatz wird eingefügt.
                 sSQL = "insert into Feldzuweisungen (Feldname,Zieltabelle,Feldzuweisung,Pflicht,Feldlaenge,Inaktiv,FeldNoUpdate,Feldtyp) values ( "
@@ -800,10 +824,12 @@ Public Class FrmEinstAllgLief
                 sSQL &= "'" & StringNOTDBNull(drOrg.Item("BPFeldtyp").ToString, "") & "'"
                 sSQL &= ");"
                 FBExecuteSQLNonQuery(sSQL, FB_CON_LieferantTabelle, "")
-                ' The source row is removed only after its insert has been issued, so an
+                ' The source row is removed only once its inserted row can be found, so an
                 ' interrupted run can be repeated without duplicating the rows already moved.
-                sSQL = "Delete from LTabellenfelder where ID=" & drOrg.Item("ID").ToString & ";"
-                FBExecuteSQLNonQuery(sSQL, FB_CON_LieferantTabelle, "")
+                If FBGetIDVALUE(sSQLPruef, FB_CON_LieferantTabelle) <> 0 Then
+                    sSQL = "Delete from LTabellenfelder where ID=" & drOrg.Item("ID").ToString & ";"
+                    FBExecuteSQLNonQuery(sSQL, FB_CON_LieferantTabelle, "")
+                End If
 
             End If
             iCounter += 1
