@@ -44,11 +44,19 @@ Public Class FrmEinstAllgMail
         ' Entries are stored before the test, so they are kept even when the test mail fails.
         Pure_Formularfelder_Schreiben(Me, "APPPARAMETER", Nothing, Nothing)
         EmailProtokollParameter_Zusammenstellen()
+        Dim iPort As Integer
+        If Not Integer.TryParse(txtMAILSMTPPORT.Text, iPort) Then
+            Meldung = "Ungültiger SMTP Port angegeben. Der Standard Port ist 25"
+            Protokoll.WriteEntryProcedure(Meldung, 999)
+
+            MessageBox.Show(Meldung, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
+            Exit Sub
+        End If
         Cursor = Cursors.WaitCursor
 
-        ' Only emptiness of the port is checked above, so the port text must also convert with
-        ' CInt here. The result text is logged, shown in the label and in a message box.
-        sRet = SendSMTPeMail(txtMAILSMTPEMPFAENGER.Text, txtMAILSMTPABSENDER.Text, "Testnachricht von SelvoLio", "Testnachricht von SelvoLio", txtMAILSMTPSERVER.Text, 1, Nothing, txtMAILSMTPAUTHUSER.Text, txtMAILSMTPAUTHPASSWORD.Text, CInt(txtMAILSMTPPORT.Text), "", chkSMTPEnableSSL.Checked)
+        ' The port text is converted above before the wait cursor is set.
+        ' The result text is logged, shown in the label and in a message box.
+        sRet = SendSMTPeMail(txtMAILSMTPEMPFAENGER.Text, txtMAILSMTPABSENDER.Text, "Testnachricht von SelvoLio", "Testnachricht von SelvoLio", txtMAILSMTPSERVER.Text, 1, Nothing, txtMAILSMTPAUTHUSER.Text, txtMAILSMTPAUTHPASSWORD.Text, iPort, "", chkSMTPEnableSSL.Checked)
         Cursor = Cursors.Default
         Protokoll.WriteEntryProcedure(sRet, 999)
 
