@@ -59,6 +59,7 @@ Public Class FrmEinstAllgemein
 			If Not IsNothing(Einstform) Then Einstform.Close()
 		Catch ex As Exception
 		End Try
+		Einstform = Nothing
 
 		Cursor.Current = Cursors.WaitCursor
 		Try

@@ -191,6 +191,7 @@ Public Class FrmEinstLieferanten
             End If
         Catch ex As Exception
         End Try
+        Einstform = Nothing
 
         '1. das MDI-Form öffnen. 
         Cursor.Current = Cursors.WaitCursor
