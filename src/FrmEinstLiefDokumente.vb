@@ -91,7 +91,7 @@ Public Class FrmEinstLiefDokumente
                 Dia.DefaultExt = "*.*"
         End Select
         If (File.Exists(txtLokaldateiDokumente.Text)) Then
-            Dia.InitialDirectory = txtLokaldateiDokumente.Text
+            Dia.InitialDirectory = Path.GetDirectoryName(txtLokaldateiDokumente.Text)
         Else
             Try
                 ' This keeps the path up to and including the last backslash, e.g.

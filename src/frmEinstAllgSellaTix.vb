@@ -45,7 +45,7 @@ Public Class FrmEinstAllgSellaTix
         dlg.DefaultExt = txtHintergrundbild.Text
 
         If IO.File.Exists(txtHintergrundbild.Text) Then
-            dlg.InitialDirectory = txtHintergrundbild.Text
+            dlg.InitialDirectory = IO.Path.GetDirectoryName(txtHintergrundbild.Text)
         Else
             dlg.InitialDirectory = "C:\"
         End If
