@@ -47,7 +47,7 @@ Public Class FrmEinstLiefDownload
         'Dateien auswählen
         If System.IO.File.Exists(txtwebdownloadpreislistebatch.Text) = True Then
             ' alter vorhandender Eintrag
-            frmFileBrowser.InitialDirectory = txtwebdownloadpreislistebatch.Text
+            frmFileBrowser.InitialDirectory = Path.GetDirectoryName(txtwebdownloadpreislistebatch.Text)
         Else
             ' Kein alter Eintrag, versuchen aus Verzeichnis
             Try
@@ -194,6 +194,7 @@ Public Class FrmEinstLiefDownload
     Private Sub CmdWebDownloadOrdneroeffnen_Click(sender As Object, e As EventArgs) Handles cmdWebDownloadOrdneroeffnen.Click
 
         'Directory öffnen
+        If String.IsNullOrWhiteSpace(Me.txtwebdownloadpreislistebatch.Text) Then Exit Sub
         Dim objProcessStart As New ProcessStartInfo With {
            .FileName = Path.GetDirectoryName(Me.txtwebdownloadpreislistebatch.Text),
            .WindowStyle = ProcessWindowStyle.Normal
@@ -230,7 +231,7 @@ Public Class FrmEinstLiefDownload
         'Dateien auswählen
         If System.IO.File.Exists(txtwebdownloadpreislistebatchvorher.Text) = True Then
             ' alter vorhandender Eintrag
-            frmFileBrowser.InitialDirectory = txtwebdownloadpreislistebatchvorher.Text
+            frmFileBrowser.InitialDirectory = Path.GetDirectoryName(txtwebdownloadpreislistebatchvorher.Text)
         Else
             ' Kein alter Eintrag, versuchen aus Verzeichnis
             Try
