@@ -47,7 +47,7 @@ Partial Public Class FrmEinstLiefFelder
 
                 'der benötigt anscheinend den Rowindex und nicht den DrawedRowindex, zumindest bei definierten Sortierungen...
                 txtFeldzuweisung.AllowDrop = True
-                txtFeldzuweisung.Text = StringNOTDBNull(DGVFelder.Rows(DGVFelder.DrawedRows(0).Index).Cells(HashSpaltenindex.Item("FELDZUWEISUNG")).Text, "")
+                txtFeldzuweisung.Text = Replacestr(StringNOTDBNull(DGVFelder.Rows(DGVFelder.DrawedRows(0).Index).Cells(HashSpaltenindex.Item("FELDZUWEISUNG")).Text, ""), Chr(164), vbCrLf)
                 Feldzuweisung_Textchange()
             Catch ex As Exception
             End Try
@@ -209,7 +209,7 @@ Partial Public Class FrmEinstLiefFelder
             lblFeldtyp.Text = StringNOTDBNull(DGVFelder.Rows(Zelle.Cell.Row.Index).Cells(HashSpaltenindex.Item("FELDTYP")).Text, "")
             lblFeldlaenge.Text = StringNOTDBNull(DGVFelder.Rows(Zelle.Cell.Row.Index).Cells(HashSpaltenindex.Item("FELDLAENGE")).Text, "")
             lblFeldbeschreibung.Text = StringNOTDBNull(DGVFelder.Rows(Zelle.Cell.Row.Index).Cells(HashSpaltenindex.Item("FELDBESCHREIBUNG")).Text, "")
-            If StringNOTDBNull(DGVFelder.Rows(Zelle.Cell.Row.Index).Cells(HashSpaltenindex.Item("VORGABE")).Text, "").Trim <> "" Then lblVorgabe.Text = "Vorgabe: " & StringNOTDBNull(DGVFelder.Rows(Zelle.Cell.Row.Index).Cells(HashSpaltenindex.Item("VORGABE")).Text, "")
+            If StringNOTDBNull(DGVFelder.Rows(Zelle.Cell.Row.Index).Cells(HashSpaltenindex.Item("VORGABE")).Text, "").Trim <> "" Then lblVorgabe.Text = "Vorgabe: " & StringNOTDBNull(DGVFelder.Rows(Zelle.Cell.Row.Index).Cells(HashSpaltenindex.Item("VORGABE")).Text, "") Else lblVorgabe.Text = ""
             lblID.Text = StringNOTDBNull(DGVFelder.Rows(Zelle.Cell.Row.Index).Cells(HashSpaltenindex.Item("ID")).Text, "")
             lblZieltabelle.Text = StringNOTDBNull(DGVFelder.Rows(Zelle.Cell.Row.Index).Cells(HashSpaltenindex.Item("ZIELTABELLE")).Text, "")
             ' Stored assignments may contain Chr(164) in place of line breaks. They are shown as
@@ -287,6 +287,7 @@ Partial Public Class FrmEinstLiefFelder
 
         If FBExecuteQueryWithParameter(FB_Adapter).Result = False Then
             FB_Adapter.Dispose()
+            Exit Sub
         End If
         FB_Adapter.Dispose()
         ' Mirrors the database update into the cached row, so the grid shows it without a reload.
@@ -314,6 +315,7 @@ Partial Public Class FrmEinstLiefFelder
             FB_Adapter.Parameters.AddWithValue("@Feldzuweisung", txtFeldzuweisung.Text)
             If FBExecuteQueryWithParameter(FB_Adapter).Result = False Then
                 FB_Adapter.Dispose()
+                Exit Sub
             End If
             FB_Adapter.Dispose()
             sSQL = "Select ID from Feldzuweisungen where Feldzuweisungen.feldname='ARTNR' and Zieltabelle='ARTIKELLIEFERANTEN';"
@@ -342,6 +344,7 @@ Partial Public Class FrmEinstLiefFelder
             FB_Adapter.Parameters.AddWithValue("@Feldzuweisung", txtFeldzuweisung.Text)
             If FBExecuteQueryWithParameter(FB_Adapter).Result = False Then
                 FB_Adapter.Dispose()
+                Exit Sub
             End If
             FB_Adapter.Dispose()
             sSQL = "Select ID from Feldzuweisungen where Feldzuweisungen.feldname='EINH' and Zieltabelle='ARTIKELLIEFERANTEN';"
@@ -386,6 +389,7 @@ Partial Public Class FrmEinstLiefFelder
         If IsNothing(DGVFelder.CurrentRow) Then
             Meldung = "Bitte eine gültige Zeile aus der Vorschautabelle auswählen!"
             MessageBox.Show(Meldung)
+            FrmVorschau.Enabled = True
             Exit Sub
         End If
         LL19.LL.Core.LlSetOption(combit.ListLabel19.LlOption.HelpAvailable, 0)
