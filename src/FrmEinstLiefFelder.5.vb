@@ -229,6 +229,7 @@ Partial Public Class FrmEinstLiefFelder
         End If
 
         PBox.Visible = False
+        PBox.Dispose()
 
         LupenFeldercheck = False
         Cursor.Current = Cursors.Default
