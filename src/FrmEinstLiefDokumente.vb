@@ -88,7 +88,7 @@ Public Class FrmEinstLiefDokumente
                 Dia.DefaultExt = ".mdb"
             Case Else
                 Dia.Filter = "CSV Dateien (.csv)|*.csv|DBF Dateien (.dbf)|*.dbf|TXT Dateien (.txt)|*.txt|XLS Dateien (.xls)|*.xls|XLSX Dateien (.xlsx)|*.xlsx|MDB Dateien (.mdb)|*.mdb|Alle Dateien (*.*)|*.*"
-                Dia.DefaultExt = "*.*"
+                Dia.DefaultExt = ".csv"
         End Select
         If (File.Exists(txtLokaldateiDokumente.Text)) Then
             Dia.InitialDirectory = Path.GetDirectoryName(txtLokaldateiDokumente.Text)

@@ -46,7 +46,7 @@ Partial Public Class FrmEinstLiefFelder
                     fdlg.DefaultExt = ".mdb"
                 Case Else
                     fdlg.Filter = "CSV Dateien (.csv)|*.csv|DBF Dateien (.dbf)|*.dbf|TXT Dateien (.txt)|*.txt|XLS Dateien (.xls)|*.xls|XLSX Dateien (.xlsx)|*.xlsx|MDB Dateien (.mdb)|*.mdb|Alle Dateien (*.*)|*.*"
-                    fdlg.DefaultExt = "*.*"
+                    fdlg.DefaultExt = ".csv"
             End Select
 
         Catch ex As Exception
@@ -162,6 +162,7 @@ Partial Public Class FrmEinstLiefFelder
         Select Case lblFeldname.Text.ToUpper
             Case "ADRNR"
                 Feldinhalt = FBGetOneStringValue("Select stringvalue from Liefparameter where paraname='BPADRNR';", "FEHLERFEHLERFEHLER", FB_CON_LieferantTabelle)
+                If Feldinhalt = "FEHLERFEHLERFEHLER" Then Feldinhalt = ""
             Case "AENDDAT"
                 ' This is stored as the assignment text "now()", not as a date value.
                 Feldinhalt = "now()"

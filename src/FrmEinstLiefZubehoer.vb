@@ -118,7 +118,7 @@ Public Class FrmEinstLiefZubehoer
                     "CSV Dateien (.csv)|*.csv|" & "DBF Dateien (.dbf)|*.dbf|" & "TXT Dateien (.txt)|*.txt|" &
                     "XLS Dateien (.xls)|*.xls|" & "XLSX Dateien (.xlsx)|*.xlsx|" & "MDB Dateien (.mdb)|*.mdb|" &
                     "Alle Dateien (*.*)|*.*"
-                FrmDIALOG1.DefaultExt = "*.*"
+                FrmDIALOG1.DefaultExt = ".csv"
         End Select
 
         If IO.File.Exists(txtLokaldateiZubehoer.Text) Then
