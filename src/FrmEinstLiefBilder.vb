@@ -147,8 +147,10 @@ Public Class FrmEinstLiefBilder
         If e.Data.GetDataPresent(DataFormats.Text) Then
             Dim feldname As String = CType(e.Data.GetData(DataFormats.StringFormat), String)
             ' Wenn ein Feld schon belegt ist, dann immer ein + als Trennzeichen dazwischenstellen
-            If CType(sender, TextBox).Text.Trim <> "" Then feldname = "+" & feldname
-            CType(sender, TextBox).SelectedText = feldname
+            Dim tbZiel As TextBox = CType(sender, TextBox)
+            If tbZiel.Text.Substring(0, tbZiel.SelectionStart).Trim <> "" Then feldname = "+" & feldname
+            If tbZiel.Text.Substring(tbZiel.SelectionStart + tbZiel.SelectionLength).Trim <> "" Then feldname = feldname & "+"
+            tbZiel.SelectedText = feldname
         End If
     End Sub
 End Class

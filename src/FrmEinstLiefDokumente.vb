@@ -183,10 +183,12 @@ Public Class FrmEinstLiefDokumente
 
         If e.Data.GetDataPresent(DataFormats.Text) Then
             Dim feldname As String = CType(e.Data.GetData(DataFormats.StringFormat), String)
-            ' A non-empty box gets a "+" before the dropped field name, so an expression "ARTNR"
-            ' plus a dropped "BILD" at the end becomes "ARTNR+BILD".
-            If CType(sender, TextBox).Text.Trim <> "" Then feldname = "+" & feldname
-            CType(sender, TextBox).SelectedText = feldname
+            ' A "+" goes between the dropped field name and any text before or after it, so an
+            ' expression "ARTNR" plus a dropped "BILD" at the end becomes "ARTNR+BILD".
+            Dim tbZiel As TextBox = CType(sender, TextBox)
+            If tbZiel.Text.Substring(0, tbZiel.SelectionStart).Trim <> "" Then feldname = "+" & feldname
+            If tbZiel.Text.Substring(tbZiel.SelectionStart + tbZiel.SelectionLength).Trim <> "" Then feldname = feldname & "+"
+            tbZiel.SelectedText = feldname
         End If
     End Sub
 

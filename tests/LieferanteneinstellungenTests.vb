@@ -197,6 +197,10 @@ Public Class LieferanteneinstellungenTests
         s.cmdZubehoerVorschau.PerformClick()
         Aufrufen(s, "TextboxGotFocus", s.TxtZubehoerGrpBez, EventArgs.Empty)
         Assert.StartsWith("Geben Sie hier an, welche Gruppenbezeichnung", s.LblAnleitung.Text)
+        s.TxtZubehoerGrpBez.Text = "Artikelnummer"
+        s.TxtZubehoerGrpBez.Select(0, 0)
+        Aufrufen(s, "ZubDRAGDROP", s.TxtZubehoerGrpBez, New DragEventArgs(New DataObject(DataFormats.StringFormat, "Bezeichnung"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Assert.Equal("Bezeichnung+Artikelnummer", s.TxtZubehoerGrpBez.Text)
         s.TxtZubehoerGrpBez.Text = """Gruppe "" + Artikelnummer"
         Assert.Equal("Gruppe 4711", s.lblVorschau.Text)
         f.cmdWartung.PerformClick()
