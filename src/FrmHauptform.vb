@@ -122,10 +122,12 @@ Public Class FrmHauptform
             Else
 
                 If System.IO.File.Exists(hg) = True Then
-                    Dim fs As System.IO.FileStream = System.IO.File.Open(hg, System.IO.FileMode.Open)
                     Dim mypic As Image
-                    mypic = System.Drawing.Image.FromStream(fs)
-                    fs.Close()
+                    Using fs As System.IO.FileStream = System.IO.File.Open(hg, System.IO.FileMode.Open)
+                        Using tmp As Image = System.Drawing.Image.FromStream(fs)
+                            mypic = New Bitmap(tmp)
+                        End Using
+                    End Using
                     Me.BackgroundImage = mypic
                     Me.BackgroundImageLayout = ImageLayout.Zoom
                     Me.Refresh()
@@ -221,44 +223,47 @@ Public Class FrmHauptform
 
         FB_EXECUTE = True
         i = 0
+        Reader = Nothing
+        Try
+            Reader = SuchCommand.ExecuteReader
 
-        Reader = SuchCommand.ExecuteReader
+            While Reader.Read
+                ' Reset to the top-level menus on every row, so each supplier is added directly under
+                ' them.
+                tooleinstellungen = ToolStripMenuItem_EinstellungenLieferanten
+                toolImport = ToolStripMenuItem_Import
 
-        While Reader.Read
-            ' Reset to the top-level menus on every row, so each supplier is added directly under
-            ' them.
-            tooleinstellungen = ToolStripMenuItem_EinstellungenLieferanten
-            toolImport = ToolStripMenuItem_Import
-
-            ToolStripItem = New ToolStripMenuItem()
-            Dim VersionsID As String = (Reader.Item("ID").ToString)
-            ' Name holds "ID,KUERZEL", for example "17,ABC". The click handlers split it on
-            ' commas, taking the ID from part 0 and the Kürzel from part 1, so the Kürzel must not
-            ' contain a comma. ErstStartTimer_Tick rebuilds this exact string to find an entry.
-            ToolStripItem.Name = Reader.Item("ID").ToString & "," & Reader.Item("KUERZEL").ToString
-            ToolStripItem.Text = Reader.Item("KUERZEL").ToString.Trim & "-" & StringNOTDBNull(Reader.Item("Lieferantname"), "")
-            AddHandler ToolStripItem.Click, AddressOf LieferantEinstellungen_Click
-            tooleinstellungen.DropDownItems.Add(ToolStripItem)
-            tooleinstellungen = ToolStripItem
+                ToolStripItem = New ToolStripMenuItem()
+                Dim VersionsID As String = (Reader.Item("ID").ToString)
+                ' Name holds "ID,KUERZEL", for example "17,ABC". The click handlers split it on
+                ' commas, taking the ID from part 0 and the Kürzel from part 1, so the Kürzel must not
+                ' contain a comma. ErstStartTimer_Tick rebuilds this exact string to find an entry.
+                ToolStripItem.Name = Reader.Item("ID").ToString & "," & Reader.Item("KUERZEL").ToString
+                ToolStripItem.Text = Reader.Item("KUERZEL").ToString.Trim & "-" & StringNOTDBNull(Reader.Item("Lieferantname"), "")
+                AddHandler ToolStripItem.Click, AddressOf LieferantEinstellungen_Click
+                tooleinstellungen.DropDownItems.Add(ToolStripItem)
+                tooleinstellungen = ToolStripItem
 
 
-            ToolStripItem = New ToolStripMenuItem()
+                ToolStripItem = New ToolStripMenuItem()
 
-            VersionsID = (Reader.Item("ID").ToString)
-            ToolStripItem.Name = Reader.Item("ID").ToString & "," & Reader.Item("KUERZEL").ToString
-            ToolStripItem.Text = Reader.Item("KUERZEL").ToString.Trim & "-" & StringNOTDBNull(Reader.Item("Lieferantname"), "")
-            AddHandler ToolStripItem.Click, AddressOf LieferantImport_Click
-            toolImport.DropDownItems.Add(ToolStripItem)
-            toolImport = ToolStripItem
-            anzahlnachher = anzahlnachher + 1
+                VersionsID = (Reader.Item("ID").ToString)
+                ToolStripItem.Name = Reader.Item("ID").ToString & "," & Reader.Item("KUERZEL").ToString
+                ToolStripItem.Text = Reader.Item("KUERZEL").ToString.Trim & "-" & StringNOTDBNull(Reader.Item("Lieferantname"), "")
+                AddHandler ToolStripItem.Click, AddressOf LieferantImport_Click
+                toolImport.DropDownItems.Add(ToolStripItem)
+                toolImport = ToolStripItem
+                anzahlnachher = anzahlnachher + 1
 
-        End While
-        ' This is cleared only after the reader loop, so other users of FB_EXECUTE keep waiting
-        ' while rows are still being read.
-        FB_EXECUTE = False
+            End While
+        Finally
+            ' This is cleared only after the reader loop, so other users of FB_EXECUTE keep waiting
+            ' while rows are still being read.
+            FB_EXECUTE = False
 
-        Reader.Close()
-        SuchCommand.Dispose()
+            If Reader IsNot Nothing Then Reader.Close()
+            SuchCommand.Dispose()
+        End Try
 
         ' With no supplier rows, the Import menu stays disabled.
         If anzahlnachher = 0 Then
@@ -569,9 +574,9 @@ Public Class FrmHauptform
                 AnzeigeFormular.Left = 0
                 AnzeigeFormular.Top = Menuleiste.Height
 
-                ' Example: a form height of 320 and a menu bar of 24 give a child 344 high, placed
+                ' Example: a client height of 320 and a menu bar of 24 give a child 296 high, placed
                 ' 24 below the top.
-                AnzeigeFormular.Height = Me.Height + Menuleiste.Height
+                AnzeigeFormular.Height = Me.ClientSize.Height - Menuleiste.Height
                 AnzeigeFormular.Width = Me.Width
                 AnzeigeFormular.Refresh()
             End If
