@@ -182,6 +182,8 @@ Partial Public Class FrmLieferantImport
                     BPArtikel.Post()
                 Catch ex As Exception
                     BPArtikel.Cancel()
+                    Protokoll.WriteErrorEntry("BGWZubehör: Kennzeichen beim Hauptartikel " & strHauptArtikelnummer & " konnte nicht gespeichert werden: " & ex.Message)
+                    GoTo weiter_mit_naechstem_Satz
                 End Try
 
             End If
@@ -203,6 +205,8 @@ Partial Public Class FrmLieferantImport
                     BPArtikelZusaetze.Append()
                 Catch ex As Exception
                     BPArtikelZusaetze.Cancel()
+                    Protokoll.WriteErrorEntry("BGWZubehör: Zubehöreintrag " & strHauptArtikelnummer & " / " & strZubehoerArtikelnummer & " konnte nicht angelegt werden: " & ex.Message)
+                    GoTo weiter_mit_naechstem_Satz
                 End Try
                 Protokoll.WriteEntry("Zubehörtabelle steht für Editierung nun bereit", 10)
 
@@ -274,6 +278,8 @@ Partial Public Class FrmLieferantImport
                     BPArtikelZusaetze.Post()
                 Catch ex As Exception
                     BPArtikelZusaetze.Cancel()
+                    Protokoll.WriteErrorEntry("BGWZubehör: Zubehöreintrag " & strHauptArtikelnummer & " / " & strZubehoerArtikelnummer & " konnte nicht gespeichert werden: " & ex.Message)
+                    GoTo weiter_mit_naechstem_Satz
                 End Try
 
                 Protokoll.WriteEntry("Alle Einträge für diesen Artikel erledigt.", 10)
@@ -337,6 +343,8 @@ weiter_mit_naechstem_Satz:
 
             Case BGWProgressArt.FEHLER
                 DGVStatus_Eintragen(DGVStatustabelle.ARTIKEL, Lettericon.DRED, BPFortschritt.Meldung)
+            Case BGWProgressArt.DGVSTATUSMELDUNG
+                DGVStatus_Eintragen(DGVStatustabelle.ARTIKEL, Lettericon.DRED, BPFortschritt.DGVStatusmeldung)
             Case BGWProgressArt.MELDUNG
                 DGVStatus_Eintragen(DGVStatustabelle.ARTIKEL, Lettericon.DGREEN, BPFortschritt.Meldung)
                 Protokoll.WriteEntry(BPFortschritt.Meldung, 999)
