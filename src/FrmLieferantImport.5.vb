@@ -139,7 +139,7 @@ Partial Public Class FrmLieferantImport
         Catch ex As Exception
             Meldung = "Da stimmt was nicht beim Zugriff auf die Daten. Das Reorganisieren kann nicht fortgesetzt werden. " & vbCrLf & ex.Message
             Protokoll.WriteErrorEntry(Meldung)
-            BGWProgress.Art = BGWProgressArt.MELDUNG
+            BGWProgress.Art = BGWProgressArt.FEHLER
             BGWProgress.Meldung = Meldung
             worker.ReportProgress(1, BGWProgress)
             ' Setting Cancel makes RunWorkerCompleted see Cancelled and set ABBRUCH.
@@ -267,6 +267,7 @@ Partial Public Class FrmLieferantImport
                     lblPBar1.Visible = True
                     Me.Refresh()
                 End If
+                PBar1.Value = e.ProgressPercentage
 
         End Select
     End Sub
