@@ -534,6 +534,7 @@ Partial Public Class FrmLieferantImport
                                 Else
                                     S_Feldwert = ""
                                 End If
+                                If S_Ziel_Quelltabelle.ToUpper = "ARTIKEL" And S_ZielFeld_Kontrolltabelle.ToUpper = "SUCHBEG" Then S_Feldwert = BPArtikelSuchbegAnpassen(S_Feldwert)
 
                                 If DR_FBDataset_FELDZUWEISUNGEN_Unterschied("FELDNOUPDATE").ToString.ToUpper = "FALSE" Then
                                     ' dieses Feld muss auch beim Artikellieferant gleich sein, wie beim Artikel.
@@ -660,7 +661,7 @@ Partial Public Class FrmLieferantImport
                                 vbNewLine & "Kann die Formel: " & DR_FBDataset_FELDZUWEISUNGEN("Feldzuweisung").ToString & " nicht auswerten!"
                             Protokoll.WriteErrorEntry(Meldung)
                         End Try
-                    Case "DOUBLE"
+                    Case "DOUBLE", "FLOAT"
                         Try
                             If HT_EditFeldliste.ContainsKey("D_" & S_Ziel_Quelltabelle & "." & S_ZielFeld_Kontrolltabelle) = False Then
                                 If S_Feldzuweisung.Trim = "" Then
@@ -899,11 +900,14 @@ BARCDPRÜFEN:
             End Try
 
             Try
-                ' The article is posted before the supplier row. A failed post is only logged, and
-                ' the loop goes on with the supplier row.
+                ' The article is posted before the supplier row. A failed post is logged and
+                ' cancelled together with the supplier row, and the loop goes on with the next row.
                 BPArtikel.Post()
             Catch ex As Exception
                 Protokoll.WriteErrorEntry("Ein Fehler ist aufgetreten beim Post von Artikel: " & ex.Message)
+                BPArtikel.Cancel()
+                BPArtikellieferanten2.Cancel()
+                GoTo WEITERSuchbegriff
             End Try
 
             ' Record dates and users are set after the first Post, as their own Edit and Post, so
@@ -1183,7 +1187,10 @@ BARCDPRÜFEN:
                     BPArtikellieferanten.GotoKey()
 
                     Do While BPArtikellieferanten.Eof = False And BPArtikellieferanten_ArtNr.AsString = S_Artikelnummer_Neu
-                        If DoubleNOTDBNull(BPArtikellieferanten.Fields("EK0.Preis").Value, 0) < D_Bias_Preis Then S_Lieferant_mit_billigstem_KonditionsPreis = BPArtikellieferanten_AdrNr.Text : D_Bias_Preis = DoubleNOTDBNull(BPArtikellieferanten.Fields("EK0.Preis").Value, 0)
+                        ' A row without a price is never the cheapest; a current supplier without
+                        ' a price gives way to any row that has one.
+                        Dim D_Zeilenpreis As Double = DoubleNOTDBNull(BPArtikellieferanten.Fields("EK0.Preis").Value, 0)
+                        If D_Zeilenpreis > 0 And (D_Bias_Preis <= 0 Or D_Zeilenpreis < D_Bias_Preis) Then S_Lieferant_mit_billigstem_KonditionsPreis = BPArtikellieferanten_AdrNr.Text : D_Bias_Preis = D_Zeilenpreis
 
                         BPArtikellieferanten.Next()
                     Loop

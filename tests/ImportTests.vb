@@ -164,18 +164,20 @@ Public Class ImportTests
 
     ''' <summary>
     ''' Two other suppliers already deliver the article; after the import the rule decides which of
-    ''' the three is the default supplier (the imported one costs 10).
+    ''' the three is the default supplier (the imported one costs 10; 0 stands for no price).
     ''' </summary>
     <Theory>
     <InlineData("AKTUELL", 5, 7, "70001")>
     <InlineData("BILLIG", 5, 7, "70002")>
+    <InlineData("BILLIG", 0, 7, "70003")>
     <InlineData("TEUER", 20, 15, "70002")>
     Public Sub Standardlieferant_nach_Regel(Regel As String, Preis2 As Double, Preis3 As Double, Standard As String)
-        Lieferant_Einrichten("REGEL", {Regel & ";Regelteil;10"}, Regel)
+        Dim Nr = Regel & Preis2
+        Lieferant_Einrichten("REGEL", {Nr & ";Regelteil;10"}, Regel)
         For Each l In {"70002=" & Preis2, "70003=" & Preis3}
             Dim d As BpNT.AutoDataSet = mdlBPNext.BPapp.DataSetInfos("ArtikelLieferanten").CreateDataSet()
             d.Append()
-            d.Fields("ArtNr").AsString = K & Regel
+            d.Fields("ArtNr").AsString = K & Nr
             d.Fields("AdrNr").AsString = l.Split("="c)(0)
             d.Fields("EK0.Preis").Value = CDbl(l.Split("="c)(1))
             d.Fields("StdKz").Value = True
@@ -183,7 +185,7 @@ Public Class ImportTests
         Next
         Dim f = Importformular()
         Importieren(f, f.chkPreisliste)
-        Dim Standardlieferanten = {"70001", "70002", "70003"}.Where(Function(n) CBool(Satz("ArtikelLieferanten", "ArtNrAdrNr", "ArtNr=" & K & Regel, "AdrNr=" & n).Fields("StdKz").Value))
+        Dim Standardlieferanten = {"70001", "70002", "70003"}.Where(Function(n) CBool(Satz("ArtikelLieferanten", "ArtNrAdrNr", "ArtNr=" & K & Nr, "AdrNr=" & n).Fields("StdKz").Value))
         Assert.Equal({Standard}, Standardlieferanten)
     End Sub
 
