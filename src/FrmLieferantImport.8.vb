@@ -172,7 +172,7 @@ Partial Public Class FrmLieferantImport
 
             Dim Pfadvorhanden As Boolean
             Dim Result As DialogResult
-            Dim frmDL As New FrmDownload
+            Dim frmDL As FrmDownload = Nothing
 
             Dim DokumenteFehlerzaehler As Integer = 0
             Dim Dokumentvorhanden As Boolean = False
@@ -297,7 +297,13 @@ Partial Public Class FrmLieferantImport
                                     Exit For
                                 End Try
 
-                                ZielVerzeichnis = Path.GetDirectoryName(Dokumentdateiname)
+                                Try
+                                    ZielVerzeichnis = Path.GetDirectoryName(Dokumentdateiname)
+                                Catch ex As Exception
+                                    Meldung = "(" & Lokaldokumentenzuweisung(i) & "): " & vbCrLf & ex.Message
+                                    Protokoll.WriteErrorEntry(Meldung)
+                                    Continue For
+                                End Try
 
                                 'Prüfen, ob der Pfad nciht irgendwas anderes ist als das, was als Dateiname gehandelt wird.
                                 If Not Directory.Exists(ZielVerzeichnis) Then
@@ -461,15 +467,20 @@ Partial Public Class FrmLieferantImport
                                             Catch ex As Exception
                                                 Meldung = "Beim Versuch ein Dokument bei ArtNr: " & BPArtikelnummer & " anzufügen gab es einen Fehler: " & ex.Message
                                                 Protokoll.WriteErrorEntry("BGWDokument: " & Meldung)
+                                                BPSpecialObjectDokument.DataSet.Cancel()
+                                                Continue For
                                             End Try
                                             Try
 
-                                                ' Post runs even when setting the fields above
-                                                ' failed.
+                                                ' Post runs only when setting the fields above
+                                                ' succeeded.
                                                 BPSpecialObjectDokument.Post()
                                                 Meldung = "hinzugefügt: " & Dokumentdateiname
                                                 Protokoll.WriteEntryProcedure(Meldung, 999)
                                             Catch ex As Exception
+                                                Meldung = "Beim Speichern eines Dokumentes bei ArtNr: " & BPArtikelnummer & " gab es einen Fehler: " & ex.Message
+                                                Protokoll.WriteErrorEntry("BGWDokument: " & Meldung)
+                                                BPSpecialObjectDokument.DataSet.Cancel()
                                             End Try
                                         End If
                                     End With
