@@ -91,7 +91,7 @@ Public Class Protokolldatei
     ''' </summary>
     Public Sub WriteEntryProcedure(message As String, Optional ByVal Protokollstufe As Integer = 999)
         If Protokollfunktion = False Then Exit Sub
-        If IsNothing(ProtokollStreamWriter.BaseStream) Then Exit Sub
+        If ProtokollStreamWriter Is Nothing OrElse IsNothing(ProtokollStreamWriter.BaseStream) Then Exit Sub
 
         If IsDBNull(message) OrElse IsNothing(message) Then message = ""
 
@@ -125,7 +125,7 @@ Public Class Protokolldatei
     ''' Protokollfunktion is off.
     ''' </summary>
     Public Sub WriteErrorEntry(message As String)
-        If IsNothing(ProtokollStreamWriter.BaseStream) Then Exit Sub
+        If ProtokollStreamWriter Is Nothing OrElse IsNothing(ProtokollStreamWriter.BaseStream) Then Exit Sub
         If message.Contains(vbCrLf) Then
             message = message.Replace(vbCrLf, vbCrLf & "                      ")
         End If
