@@ -36,7 +36,9 @@ Public Class FrmEinstLiefZuschlagKalk
         FBCmdupdkalk.Dispose()
         ' Read before the refill replaces the data source. This restores the same row position,
         ' not the same record.
-        BookMark = DGVLKalkulation.CurrentRow.Index
+        If DGVLKalkulation.CurrentRow IsNot Nothing Then
+            BookMark = DGVLKalkulation.CurrentRow.Index
+        End If
         FBFillDataset("LKALKULATION", 50, "", "", "", FB_CON_LieferantTabelle, Nothing)
         DGVLKalkulation.DataSource = FBDataset.Tables("LKALKULATION")
         ' Column 1 is used because the ID column is hidden, and a hidden cell cannot become the
@@ -46,7 +48,7 @@ Public Class FrmEinstLiefZuschlagKalk
 
     Private Sub CmdKalkLoeschen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdKalkLoeschen.Click
         ' The threshold 0 row is the base group and must stay.
-        If CType(txtKalkPreisab.Text, Integer) = 0 Then
+        If CType(Val(Replace(txtKalkPreisab.Text, ",", ".")), Integer) = 0 Then
             Meldung = "Die Zuschlaggruppe 'ab 0,- Euro' kann nicht gelöscht werden."
             System.Windows.Forms.MessageBox.Show(Meldung, "Hinweis", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information, System.Windows.Forms.MessageBoxDefaultButton.Button1, 0, False)
             Exit Sub
@@ -61,6 +63,7 @@ Public Class FrmEinstLiefZuschlagKalk
             fbcmddel2.ExecuteNonQuery()
         Catch fbex As Exception
         End Try
+        fbcmddel2.Dispose()
         FBFillDataset("LKALKULATION", 50, "", "", "", FB_CON_LieferantTabelle, Nothing)
         DGVLKalkulation.DataSource = FBDataset.Tables("LKALKULATION")
         Try
