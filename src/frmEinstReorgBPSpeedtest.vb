@@ -3,6 +3,13 @@ Imports BpNT
 
 Public Class FrmEinstReorgBPSpeedtest
     Private Sub FrmEinstReorgBPSpeedtest_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        'Laufenden Test zuerst abbrechen und sein Ende abwarten
+        If (BGWSpeedtest.IsBusy) Then
+            BGWSpeedtest.CancelAsync()
+            While BGWSpeedtest.IsBusy
+                Application.DoEvents()
+            End While
+        End If
         'Testartikel löschen falls noch nicht gelöscht
         If (BPArtikel.IsRanged()) Then
             BPArtikel.CancelRange()
@@ -59,6 +66,7 @@ Public Class FrmEinstReorgBPSpeedtest
         Dim bpSpeedtestLoeschen As Long
         Dim bpSpeedtestGesamt As Double
         Dim bpAnzahl As Integer
+        Dim bpLoeschFehler As Integer
 
         ' CInt of the combo text throws on non-numeric input; the BackgroundWorker passes that
         ' exception to RunWorkerCompleted as e.Error.
@@ -75,6 +83,16 @@ Public Class FrmEinstReorgBPSpeedtest
             BPArtikel.CancelRange()
         End If
         Try
+            'Nummerierte Testdatensätze eines abgebrochenen Laufs löschen
+            i = 1
+            Do
+                BPArtikel.Indices("Nr").Select()
+                BPArtikel.SetKey()
+                BPArtikel.Fields("ARTNR").AsString = "CSSPEEDTEST" + i.ToString
+                If (BPArtikel.GotoKey() = False) Then Exit Do
+                BPArtikel.Delete()
+                i += 1
+            Loop
             BPArtikel.Indices("Nr").Select()
             BPArtikel.SetKey()
             BPARTIKEL_ARTNR.AsString = "CSSPEEDTEST1234"
@@ -117,6 +135,7 @@ Public Class FrmEinstReorgBPSpeedtest
                     worker.ReportProgress(CInt((i * 100) / bpAnzahl), Progress)
                     'Abbruch
                     If (worker.CancellationPending = True) Then
+                        TestdatenLoeschen(liOfTestdaten)
                         e.Cancel = True
                         Exit Sub
                     End If
@@ -140,6 +159,7 @@ Public Class FrmEinstReorgBPSpeedtest
                         BPArtikel.Delete()
                     End If
                 Catch ex As Exception
+                    bpLoeschFehler += 1
                 End Try
                 'Fortschritt für BGW ausgeben
                 If (i Mod 100 = 0) Then
@@ -149,6 +169,7 @@ Public Class FrmEinstReorgBPSpeedtest
                     worker.ReportProgress(CInt((i * 100) / bpAnzahl), Progress)
                     'Abbruch
                     If (worker.CancellationPending = True) Then
+                        TestdatenLoeschen(liOfTestdaten)
                         e.Cancel = True
                         Exit Sub
                     End If
@@ -167,6 +188,9 @@ Public Class FrmEinstReorgBPSpeedtest
 
             'Test beendet
             Meldung = "BPSpeedtest beendet - Testdaten gelöscht."
+            If (bpLoeschFehler > 0) Then
+                Meldung = "BPSpeedtest beendet - " + bpLoeschFehler.ToString + " Testdatensätze konnten nicht gelöscht werden."
+            End If
             Progress.Art = BGWProgressArt.MELDUNG
             Progress.Meldung = Meldung
             worker.ReportProgress(0, Progress)
@@ -235,6 +259,20 @@ Public Class FrmEinstReorgBPSpeedtest
     Private Sub CmdAbbruch_Click(sender As Object, e As EventArgs) Handles CmdAbbruch.Click
         ' This only sets CancellationPending; DoWork stops at its next checkpoint.
         BGWSpeedtest.CancelAsync()
+    End Sub
+
+    Private Sub TestdatenLoeschen(liOfTestdaten As List(Of String))
+        For Each Eintrag As String In liOfTestdaten
+            Try
+                BPArtikel.Indices("Nr").Select()
+                BPArtikel.SetKey()
+                BPArtikel.Fields("ARTNR").AsString = Eintrag
+                If (BPArtikel.GotoKey() = True) Then
+                    BPArtikel.Delete()
+                End If
+            Catch ex As Exception
+            End Try
+        Next
     End Sub
 
     Private Sub FrmEinstReorgBPSpeedtest_Shown(sender As Object, e As EventArgs) Handles Me.Shown
