@@ -196,6 +196,8 @@ Partial Public Class FrmLieferantImport
 
         Select Case status.Art
             Case BGWProgressArt.FORTSCHRITTSANZEIGE
+                PBar1.Value = e.ProgressPercentage
+                lblPBar1.Text = status.Meldung & " " & status.Counter & "/" & status.Rekordanzahl
                 ' Refresh runs only when the visibility actually changes, not on every 100-record
                 ' tick.
                 If PBar1.Visible = False Then
