@@ -17,7 +17,7 @@ Module mdlPureComponentsFB
         Dim bools As Integer = 0
 
         For Each ctl In AllControls(FRM)
-            If Not IsNothing(ctl.DataBindings) Then
+            If Not IsNothing(ctl.DataBindings) AndAlso ctl.DataBindings.Count > 0 Then
                 If InStr(StringNotNothing(ctl.Tag, "").ToLower, "indirekt") > 0 Then
                     GoTo nechste
                 End If
