@@ -1052,7 +1052,7 @@ Module mdlSellaTix
                                                     Abfrage = Abfrage + "END;"
                                                     FBExecuteSQLNonQuery(Abfrage, FB_CON_LieferantTabelle)
                                                     Abfrage = "Select * from LParameter;"
-                                                    If FBExistsTable("LParameter") = True Then
+                                                    If FBExistsTable("LParameter", FB_CON_LieferantTabelle) = True Then
                                                         Try
                                                             FBFillDataset("LPARAMETER", 31, "", Abfrage, "", FB_CON_LieferantTabelle)
                                                         Catch ex0 As Exception
@@ -1114,6 +1114,8 @@ Module mdlSellaTix
                                                         Catch ex21 As Exception
 
                                                         End Try
+                                                        FBDataReader.Close()
+                                                        FBCmd.Dispose()
                                                     End If
 
                                                     ' The renames must run after the copy, because the
@@ -1335,6 +1337,8 @@ LParameterFertig:
                 Meldung = Meldung & Dateiname & vbCrLf
                 Meldung = Meldung & "Hier die Fehlermeldung: " & vbCrLf & ex.Message
                 MessageBox.Show(Meldung)
+                reader.Close()
+                command.Dispose()
                 Return False
             End Try
             Meldung = CStr(Now) & vbCrLf
@@ -1355,6 +1359,8 @@ LParameterFertig:
                     End If
                 End If
             End While
+            reader.Close()
+            command.Dispose()
             Try
                 My.Computer.FileSystem.WriteAllText(Dateiname, Meldung, False)
             Catch ex As Exception
