@@ -78,7 +78,7 @@ Module mdlSylvanData
 
         Dim csvReaderOptions As New CsvDataReaderOptions
 
-        If IsNothing(CSVStruktur.TRENNER) Then
+        If CSVStruktur.TRENNER = Nothing Then
             CSVStruktur.TRENNER = ","c
         End If
         csvReaderOptions.Delimiter = CSVStruktur.TRENNER
@@ -162,7 +162,7 @@ Module mdlSylvanData
             ' The file is read a second time only when a cap is set, to report the total. Example:
             ' "Datensatzanzahl: 100 / 2500".
             Dim gesamt_selekt As Long = Sylvan_CSVCountLines(CSVStruktur)
-            Return "Datensatzanzahl: " & CSVStruktur.NurMaximal_Anzahl_Einlesen.ToString & " / " & gesamt_selekt.ToString
+            Return "Datensatzanzahl: " & import_data_tab.Rows.Count.ToString & " / " & gesamt_selekt.ToString
         End If
 
 
@@ -289,7 +289,7 @@ Module mdlSylvanData
 
         Meldung = ""
 
-        ' A type not listed here runs past the Select with no import done.
+        ' A type not listed here is reported as an error with no import done.
         Select Case ImportDateiParameter.Dateityp.ToUpper
 
             'Import einer CSV-Datei
@@ -535,6 +535,10 @@ Module mdlSylvanData
 
                 'Die Verbindung wird geschlossen
                 oledb_conn.Close()
+
+            Case Else
+                Meldung = "Unbekannter Dateityp: " & ImportDateiParameter.Dateityp
+                GoTo malende2
 
         End Select
 
