@@ -3,7 +3,7 @@ Imports System.Net
 
 Public Class FrmDownload
 
-    ' Download dialog of the picture and document jobs (FrmLieferantImport.7/.8). Result:
+    ' Download dialog of the picture and document jobs (FrmLieferantImport.PreislisteBilder/.BilderDokumente). Result:
     ' OK = file loaded, Abort = download failed or cancelled, Ignore = skipped by the user.
     Private Sub FrmDownload_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         If chkAutostartDownload.Checked Then
