@@ -292,8 +292,8 @@ Partial Public Class FrmLieferantImport
                                     Meldung = "(" & Lokaldokumentenzuweisung(i) & "): " & vbCrLf & ex.Message
                                     Protokoll.WriteErrorEntry(Meldung)
                                     ' A failed expression abandons all remaining slots of this
-                                    ' article, while a missing folder at 283 skips only the
-                                    ' current slot.
+                                    ' article, while a missing folder skips only the current
+                                    ' slot.
                                     Exit For
                                 End Try
 
@@ -344,8 +344,8 @@ Partial Public Class FrmLieferantImport
                                     If Webdokumentname.EndsWith("/") Or Webdokumentname.EndsWith("\") Then
                                         Continue For
                                     End If
-                                    ' Each download gets a fresh dialog, which is disposed at 329
-                                    ' after it closes.
+                                    ' Each download gets a fresh dialog, which is disposed after
+                                    ' it closes.
                                     frmDL = New FrmDownload
                                     With frmDL
                                         .lblQuelldatei.Text = Webdokumentname
@@ -358,7 +358,7 @@ Partial Public Class FrmLieferantImport
                                         Result = .ShowDialog
                                         ' Ignore and Abort both clear the file name so nothing is
                                         ' linked; only Abort counts as a document error. Any other
-                                        ' result keeps the name, and the file is rechecked at 332.
+                                        ' result keeps the name, and the file is rechecked below.
                                         If Result = Windows.Forms.DialogResult.Ignore Then
                                             Dokumentdateiname = ""
                                         ElseIf Result = DialogResult.Abort Then
