@@ -275,8 +275,7 @@ Public Class FrmEinstAllgLief
         Dim sDBArt As String
         Cursor.Current = Cursors.WaitCursor
         ' The open call gets only the ID, so the current box values are written to the row first.
-        Ds_speichern()
-        If Not bDsGespeichert Then
+        If Not Ds_speichern() Then
             Cursor.Current = Cursors.Default
             Exit Sub
         End If
@@ -311,7 +310,6 @@ Public Class FrmEinstAllgLief
         MessageBox.Show(Meldung, "Datenbankverbindung...", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
     Private aktuelles_Liefkuerzel As String = ""
-    Private bDsGespeichert As Boolean = True
 
     ''' <summary>
     ''' Remembers the code on entry so that an empty or duplicate entry can be put back.
@@ -346,14 +344,13 @@ Public Class FrmEinstAllgLief
 
     ''' <summary>
     ''' Does nothing while no ID is loaded. The code is saved trimmed; a failed update is reported
-    ''' and leaves bDsGespeichert False.
+    ''' and gives False.
     ''' </summary>
-    Sub Ds_speichern()
+    Function Ds_speichern() As Boolean
 
         Dim fbcommand As FbCommand
         Dim sSQL As String
 
-        bDsGespeichert = True
         If Not StringNOTDBNull(txtID.Text, "") = "" Then
 
             sSQL = "Update Lieferanten SET " & _
@@ -375,14 +372,15 @@ Public Class FrmEinstAllgLief
             FBEQWP = FBExecuteQueryWithParameter(fbcommand)
             fbcommand.Dispose()
             If FBEQWP.Result = False Then
-                bDsGespeichert = False
                 Protokoll.WriteEntryProcedure(FBEQWP.Message, 999)
                 MessageBox.Show(FBEQWP.Message, "FEHLER", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
             End If
 
 
         End If
-    End Sub
+        Return True
+    End Function
 
     Private Sub CmdLoeschen_Click(sender As Object, e As EventArgs) Handles cmdLoeschen.Click
         Dim Result As DialogResult
@@ -470,8 +468,7 @@ Public Class FrmEinstAllgLief
 
 
         If Not txtID.Text = "" Then
-            Ds_speichern()
-            If Not bDsGespeichert Then Exit Sub
+            If Not Ds_speichern() Then Exit Sub
 
             ' Only the matching grid row's name and code cells are updated, so no reload is
             ' needed. The loop stops at the first match.
