@@ -147,10 +147,7 @@ Public Class FrmEinstLiefBilder
         If e.Data.GetDataPresent(DataFormats.Text) Then
             Dim feldname As String = CType(e.Data.GetData(DataFormats.StringFormat), String)
             ' Wenn ein Feld schon belegt ist, dann immer ein + als Trennzeichen dazwischenstellen
-            Dim tbZiel As TextBox = CType(sender, TextBox)
-            If tbZiel.Text.Substring(0, tbZiel.SelectionStart).Trim <> "" Then feldname = "+" & feldname
-            If tbZiel.Text.Substring(tbZiel.SelectionStart + tbZiel.SelectionLength).Trim <> "" Then feldname = feldname & "+"
-            tbZiel.SelectedText = feldname
+            Feldname_einfuegen(CType(sender, TextBox), feldname)
         End If
     End Sub
 End Class

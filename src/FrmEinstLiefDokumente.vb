@@ -185,10 +185,7 @@ Public Class FrmEinstLiefDokumente
             Dim feldname As String = CType(e.Data.GetData(DataFormats.StringFormat), String)
             ' A "+" goes between the dropped field name and any text before or after it, so an
             ' expression "ARTNR" plus a dropped "BILD" at the end becomes "ARTNR+BILD".
-            Dim tbZiel As TextBox = CType(sender, TextBox)
-            If tbZiel.Text.Substring(0, tbZiel.SelectionStart).Trim <> "" Then feldname = "+" & feldname
-            If tbZiel.Text.Substring(tbZiel.SelectionStart + tbZiel.SelectionLength).Trim <> "" Then feldname = feldname & "+"
-            tbZiel.SelectedText = feldname
+            Feldname_einfuegen(CType(sender, TextBox), feldname)
         End If
     End Sub
 

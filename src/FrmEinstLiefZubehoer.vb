@@ -270,10 +270,7 @@ Public Class FrmEinstLiefZubehoer
         If e.Data.GetDataPresent(DataFormats.Text) Then
             Dim myString As String = e.Data.GetData(DataFormats.StringFormat)
             'Wenn ein Feld schon belegt ist, dann immer ein + als Trennzeichen dazwischenstellen
-            Dim tbZiel As TextBox = CType(sender, TextBox)
-            If tbZiel.Text.Substring(0, tbZiel.SelectionStart).Trim <> "" Then myString = "+" & myString
-            If tbZiel.Text.Substring(tbZiel.SelectionStart + tbZiel.SelectionLength).Trim <> "" Then myString = myString & "+"
-            tbZiel.SelectedText = myString
+            Feldname_einfuegen(CType(sender, TextBox), myString)
         End If
     End Sub
 

@@ -297,6 +297,15 @@ Module mdlGlobaleFunktionen
     End Function
 
     ''' <summary>
+    ''' Puts Feldname at the caret of Box, with a "+" between it and any text before or after it.
+    ''' </summary>
+    Public Sub Feldname_einfuegen(Box As TextBox, Feldname As String)
+        If Box.Text.Substring(0, Box.SelectionStart).Trim <> "" Then Feldname = "+" & Feldname
+        If Box.Text.Substring(Box.SelectionStart + Box.SelectionLength).Trim <> "" Then Feldname = Feldname & "+"
+        Box.SelectedText = Feldname
+    End Sub
+
+    ''' <summary>
     ''' Fills the form's fields from the parameter rows of Tabelle (APPPARAMETER or LIEFPARAMETER)
     ''' over Con. Row name = control name without its prefix, upper-cased (txtBPAdrNR → BPADRNR):
     ''' combo…/txt… STRING (a txt box with password character PASSWORD), chk… BOOLEAN, nud…
