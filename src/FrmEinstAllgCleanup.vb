@@ -43,6 +43,8 @@ Partial Public Class FrmEinstAllgCleanup
 #Region "Masterdatensatz prüfen"
 
     Private Sub CmdMasterdatensatz_Click(sender As Object, e As EventArgs) Handles CmdMasterdatensatz.Click
+        ' RunWorkerAsync throws while the worker is still busy, so a second click is ignored.
+        If BGWMasterdatensatz.IsBusy Then Exit Sub
         'Starten des BackgroundWorkers
         Abbruch_Angefordert_Counter = 0
         LblBgwMeldungMaster.Visible = True
@@ -391,6 +393,8 @@ Abbruch:
 
     Dim ScanOrdner As String
     Private Sub CmdScanOrdnerStart_Click(sender As Object, e As EventArgs) Handles CmdScanOrdnerStart.Click
+        ' RunWorkerAsync throws while the worker is still busy, so a second click is ignored.
+        If BGWOrdner.IsBusy Then Exit Sub
 
         ' ACHTUNG !!!!!!!!
 

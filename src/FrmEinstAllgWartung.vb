@@ -97,8 +97,7 @@ Public Class FrmEinstAllgWartung
                                 BPArtikel.Post()
 
                                 ' The cleared GSPKZ flag is already posted at this point. An
-                                ' article whose Edit or Delete then fails therefore stays
-                                ' unblocked, with only a log entry to show it.
+                                ' article whose Delete then fails is blocked again in the Catch.
                                 Try
                                     BPArtikel.Edit()
                                 Catch ex As Exception
@@ -111,16 +110,20 @@ Public Class FrmEinstAllgWartung
 
                                 Try
                                     BPArtikel.Delete()
+                                    Meldung = RS & " wurde gelöscht."
+                                    Protokoll.WriteEntry("BGWGesperrteLoeschen: " & Meldung, ProtokollEreignisTyp.Info)
+                                    Geloescht = True
                                 Catch ex As Exception
 
                                     BPArtikel.Cancel()
                                     Meldung = "Es gab Probleme den Datensatz vom Artikel: " & RS &
                                   " zu löschen: " & ex.Message
                                     Protokoll.WriteEntry("BGWGesperrteLoeschen: " & Meldung, ProtokollEreignisTyp.Info)
+                                    ' The article stays, so it is blocked again.
+                                    BPArtikel.Edit()
+                                    BPArtikel.Fields("GSPKZ").Value = True
+                                    BPArtikel.Post()
                                 End Try
-                                Meldung = RS & " wurde gelöscht."
-                                Protokoll.WriteEntry("BGWGesperrteLoeschen: " & Meldung, ProtokollEreignisTyp.Info)
-                                Geloescht = True
                             End If
                         End If
                     End If
@@ -129,8 +132,7 @@ Public Class FrmEinstAllgWartung
 
             ' After a deletion Next is skipped, because the loop relies on Delete leaving the
             ' cursor on the following record. Calling Next there as well would pass over one
-            ' article unchecked. Geloescht stays True even when the Delete in the Try above
-            ' failed.
+            ' article unchecked.
             If Not Geloescht Then BPArtikel.Next()
 
             If iCounter Mod 10 = 0 Then
@@ -234,6 +236,8 @@ Public Class FrmEinstAllgWartung
     End Sub
 
     Private Sub CmdGesperrteLoeschen_Click(sender As Object, e As EventArgs) Handles cmdGesperrteLoeschen.Click
+        ' RunWorkerAsync throws while the worker is still busy, so a second click is ignored.
+        If BGWGesperrteLoeschen.IsBusy Then Exit Sub
         Meldung = "Diese Routine löscht Datensätze im " & BPProgrammversion & " die seit mehr als " & Me.nudLoeschtage.Text & " Tagen gesperrt sind." & vbNewLine
         Meldung &= "Dabei wird geprüft, ob der Artikel tatsächlich löschbar ist - also ob er beispielsweise noch auf Lager ist oder Umsatz hat." & vbNewLine
         Meldung &= "Nur, wenn der Artikel manuell im " & BPProgrammversion & " löschbar wäre, dann wird er auch hier gelöscht." & vbNewLine

@@ -22,6 +22,26 @@ Public Class ProgrammeinstellungenTests
         Return ds.GotoKey()
     End Function
 
+    ''' <summary>
+    ''' Clicks the start button once more at the worker's first progress report, while it still runs,
+    ''' and gives what that click threw.
+    ''' </summary>
+    Private Function Zweiter_Klick(Seite As Form, Worker As ComponentModel.BackgroundWorker, Klick As String) As Func(Of Exception)
+        Dim Fehler As Exception = New Exception("Kein Fortschritt gemeldet.")
+        Dim Geklickt = False
+        AddHandler Worker.ProgressChanged, Sub()
+                                               If Geklickt Then Exit Sub
+                                               Geklickt = True
+                                               Fehler = Nothing
+                                               Try
+                                                   Aufrufen(Seite, Klick, Seite, EventArgs.Empty)
+                                               Catch ex As Exception
+                                                   Fehler = ex
+                                               End Try
+                                           End Sub
+        Return Function() Fehler
+    End Function
+
     ''' <summary>Answers one SMTP session on the listener and gives what the client sent.</summary>
     Private Function Smtp_Sitzung(Listener As Net.Sockets.TcpListener) As String
         Dim Text As New Text.StringBuilder
@@ -247,15 +267,31 @@ Public Class ProgrammeinstellungenTests
             Artikel.Fields("GspInfo").Text = a.Item4
             Artikel.Post()
         Next
+        ' The ERP refuses to delete an article with stock: it stays, and stays blocked.
+        Artikel.Append()
+        Artikel.Fields("ArtNr").Text = K & "-6"
+        Artikel.Fields("GspKz").Value = True
+        Artikel.Fields("GspDat").Value = Now.AddDays(-200)
+        Artikel.Fields("LagMge").Value = 5
+        Artikel.Post()
         If BPArtikel.IsRanged Then BPArtikel.CancelRange()
         BPArtikel.Indices("Nr").Select()
         Dim Seite As New FrmEinstAllgWartung
         Seite.Show()
+        Dim Zweiter = Zweiter_Klick(Seite, Seite.BGWGesperrteLoeschen, "CmdGesperrteLoeschen_Click")
+        Meldungen.Clear()
         Antwort = DialogResult.Yes
         Aufrufen(Seite, "CmdGesperrteLoeschen_Click", Seite, EventArgs.Empty)
         Antwort = DialogResult.OK
         Seite.Close()
+        Assert.Null(Zweiter())
+        Assert.Single(Meldungen.Where(Function(m) m.Contains("Haben Sie eine aktuelle Datensicherung?")))
         Assert.Equal({K & "-2", K & "-3", K & "-4", "ZZ-5"}, Daten.Select(Function(a) a.Item1).Where(Function(n) Vorhanden("Artikel", "Nr", "ArtNr", n)))
+        Artikel.Indices("Nr").Select()
+        Artikel.SetKey()
+        Artikel.Fields("ArtNr").Text = K & "-6"
+        Assert.True(Artikel.GotoKey())
+        Assert.True(CBool(Artikel.Fields("GspKz").Value))
     End Sub
 
     <Fact>
@@ -305,7 +341,9 @@ Public Class ProgrammeinstellungenTests
         Dim Seite As New FrmEinstAllgCleanup
         Seite.Show()
         Seite.TxtDokumenteLoeschenOrdner.Text = Ordner
+        Dim Zweiter = Zweiter_Klick(Seite, Seite.BGWMasterdatensatz, "CmdMasterdatensatz_Click")
         Aufrufen(Seite, "CmdMasterdatensatz_Click", Seite, EventArgs.Empty)
+        Assert.Null(Zweiter())
         Assert.Equal("fertig", Seite.LblBgwMeldungMaster.Text)
         Seite.Close()
         Assert.False(Vorhanden("Dokumente", "ID", "ID", IDs(0)))

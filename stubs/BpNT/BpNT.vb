@@ -645,6 +645,7 @@ Namespace BpNT
         End Sub
 
         ' Removes the current record; the cursor is then on the following one (Eof after the last).
+        ' An article that still has stock (LagMge) is refused, as the ERP does.
         Public Sub Delete()
             If zustand = Modus.Anfuegen Then
                 Cancel()
@@ -652,6 +653,8 @@ Namespace BpNT
             End If
             Cancel()
             If Aktuell() Is Nothing Then Throw New Exception("Die Tabelle " & Tab.Name & " hat keinen aktuellen Datensatz.")
+            Dim lag = Tab.FeldNr("LagMge")
+            If lag >= 0 AndAlso Convert.ToDouble(If(zeile(lag), 0)) <> 0 Then Throw New Exception("Der Artikel hat noch Lagerbestand und kann nicht gelöscht werden.")
             Dim alt = pos
             Tab.Entfernen(zeile)
             zeile = Nothing
